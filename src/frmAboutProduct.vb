@@ -1,0 +1,3 @@
+Public Class frmAboutProduct
+    Inherits System.Windows.Forms.Form
+End Class

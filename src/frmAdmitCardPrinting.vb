@@ -1,0 +1,3 @@
+Public Class frmAdmitCardPrinting
+    Inherits System.Windows.Forms.Form
+End Class

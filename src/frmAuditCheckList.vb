@@ -1,0 +1,3 @@
+Public Class frmAuditCheckList
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmBackupSQLServer
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmBooksList
+    Inherits System.Windows.Forms.Form
+End Class

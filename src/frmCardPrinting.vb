@@ -1,0 +1,3 @@
+Public Class frmCardPrinting
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmCataloging
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmChangePassword
+    Inherits System.Windows.Forms.Form
+End Class

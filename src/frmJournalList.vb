@@ -1,0 +1,3 @@
+Public Class frmJournalList
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,4 @@
+Public Class frmMagazineEntry
+    Inherits System.Windows.Forms.Form
+    Public byteOperation As Byte
+End Class

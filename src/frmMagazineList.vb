@@ -1,0 +1,3 @@
+Public Class frmMagazineList
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,4 @@
+Public Class frmMembersType
+    Inherits System.Windows.Forms.Form
+    Public byteOperation As Byte
+End Class

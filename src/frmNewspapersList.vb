@@ -1,0 +1,3 @@
+Public Class frmNewspapersList
+    Inherits System.Windows.Forms.Form
+End Class

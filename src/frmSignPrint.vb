@@ -1,0 +1,3 @@
+Public Class frmSignPrint
+    Inherits System.Windows.Forms.Form
+End Class

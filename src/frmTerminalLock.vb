@@ -1,0 +1,3 @@
+Public Class frmTerminalLock
+    Inherits System.Windows.Forms.Form
+End Class

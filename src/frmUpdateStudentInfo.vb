@@ -1,0 +1,3 @@
+Public Class frmUpdateStudentInfo
+    Inherits System.Windows.Forms.Form
+End Class

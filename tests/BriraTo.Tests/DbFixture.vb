@@ -1,0 +1,27 @@
+Imports System.IO
+
+''' <summary>
+''' A fresh AutoLib database for the tests that need one: the set-up script creates it and writes
+''' ConnectionString.Txt beside BriraTo.exe; the program's own OpenConnection then reads it.
+''' </summary>
+Public Class DbFixture
+    Public Sub New()
+        Dim Root As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(Root, "scripts", "setup-db.sh"))
+            Root = Path.GetDirectoryName(Root.TrimEnd("/"c))
+        End While
+        Dim DbName As String = If(Environment.GetEnvironmentVariable("AUTOLIB_TEST_DB"), "autolib_test")
+        Dim OutDir As String = Path.GetDirectoryName(GetType(BriraTo.frmMenu).Assembly.Location)
+        Dim p As Process = Process.Start(New ProcessStartInfo("bash", String.Format("""{0}"" --fresh {1} ""{2}""", Path.Combine(Root, "scripts", "setup-db.sh"), DbName, OutDir)) With {.UseShellExecute = False})
+        p.WaitForExit()
+        If p.ExitCode <> 0 Then Throw New Exception("setup-db.sh failed")
+        If Not OpenConnection() Then Throw New Exception("OpenConnection failed")
+        G__CURRENT_UID = "ADMIN"
+        G__CUR_DATE = Today
+    End Sub
+End Class
+
+<CollectionDefinition("db")>
+Public Class DbCollection
+    Implements ICollectionFixture(Of DbFixture)
+End Class
