@@ -296,7 +296,7 @@ INSERT INTO P_Duel (Dummy) VALUES ('X');
 
 INSERT INTO P_User (U_ID, U_Name, U_Type, Password, Active) VALUES
 -- ADMIN password
-    ('ADMIN', 'Administrator', 'A', 'ENCRYPTED_A', 'Y');
+    ('ADMIN', 'Administrator', 'A', '01AF', 'Y');
 
 INSERT INTO L_Language (PrintLanguage, FontFace, FontSize) VALUES ('English', 'Arial', 12);
 
