@@ -21,6 +21,8 @@ Public Class frmJournalEntry
         con.Close()
         ' Setting the language fires cmbPrintLang_SelectedValueChanged, which loads the title list.
         cmbPrintLang.Text = Trim(G__PRINT_LANG)
+        ' With no print language set up, the first one is taken, so the issue/return forms list the copy.
+        If cmbPrintLang.SelectedIndex < 0 And cmbPrintLang.Items.Count > 0 Then cmbPrintLang.SelectedIndex = 0
 
         dtPublishDate.Value = G__CUR_DATE
         txtOperation.Text = IIf(byteOperation = 5, "DISPLAY", "NEW")
