@@ -4,17 +4,24 @@
 Public Class frmLogin
 
     ''' <summary>
-    ''' True when an active user has this ID and password; then sets the current user's globals.
+    ''' The name of the active user with this ID and password, or Nothing.
     ''' </summary>
-    Public Function CheckLogin(ByVal UserID As String, ByVal Password As String) As Boolean
+    Public Shared Function UserNameFor(ByVal UserID As String, ByVal Password As String) As Object
         Dim Con As Object = New OleDb.OleDbConnection
         Con.ConnectionString = ConString
         Con.Open()
         Dim Cmd As New OleDb.OleDbCommand("Select U_Name From P_User Where U_ID=? And Password=? And Active='Y'", Con)
         Cmd.Parameters.AddWithValue("@U_ID", Trim(UserID))
         Cmd.Parameters.AddWithValue("@Password", Encrypt_v1(Password))
-        Dim UName As Object = Cmd.ExecuteScalar
+        UserNameFor = Cmd.ExecuteScalar
         Con.Close()
+    End Function
+
+    ''' <summary>
+    ''' True when an active user has this ID and password; then sets the current user's globals.
+    ''' </summary>
+    Public Function CheckLogin(ByVal UserID As String, ByVal Password As String) As Boolean
+        Dim UName As Object = UserNameFor(UserID, Password)
         If UName Is Nothing Then Return False
         G__CURRENT_UID = UCase(Trim(UserID))
         G__CURRENT_UNAME = Trim(UName)
