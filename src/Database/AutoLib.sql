@@ -2,55 +2,58 @@
 -- Names are unquoted, so PostgreSQL folds them to lower case and the program's mixed-case SQL
 -- matches them. Column types follow the program's readers: GetInt16/GetByte -> smallint,
 -- GetInt64 -> bigint, GetDouble -> double precision, GetDateTime -> timestamp, pictures -> bytea,
--- text read with GetString -> varchar NOT NULL DEFAULT ''.
+-- text read with GetString -> citext NOT NULL DEFAULT ''. citext compares, sorts and groups
+-- without regard to case, as SQL Server's default collation does (so 'admin' finds 'ADMIN').
+CREATE EXTENSION IF NOT EXISTS citext;
 
 -- SQL Server functions the program's SQL calls.
 CREATE FUNCTION GetDate() RETURNS timestamp
     LANGUAGE sql STABLE AS 'SELECT localtimestamp';
 
--- 1-based position of find in txt, 0 when absent (also for an empty find), like SQL Server's.
+-- 1-based position of find in txt, 0 when absent (also for an empty find), ignoring case, like
+-- SQL Server's.
 CREATE FUNCTION CharIndex(find text, txt text) RETURNS integer
-    LANGUAGE sql IMMUTABLE AS 'SELECT CASE WHEN find = '''' THEN 0 ELSE strpos(txt, find) END';
+    LANGUAGE sql IMMUTABLE AS 'SELECT CASE WHEN find = '''' THEN 0 ELSE strpos(lower(txt), lower(find)) END';
 
 -- Books
 CREATE TABLE L_AccessionRegister (
     AccessionNo    bigint PRIMARY KEY,
     PurDate        timestamp,
-    Author         varchar NOT NULL DEFAULT '',
-    OtherAuthors   varchar NOT NULL DEFAULT '',
-    Title          varchar NOT NULL DEFAULT '',
-    SubTitle       varchar NOT NULL DEFAULT '',
-    Subject        varchar NOT NULL DEFAULT '',
-    Reference      varchar NOT NULL DEFAULT '',
-    Status         varchar NOT NULL DEFAULT '',
-    Edition        varchar NOT NULL DEFAULT '',
-    Publisher      varchar NOT NULL DEFAULT '',
-    Pub_Place      varchar NOT NULL DEFAULT '',
+    Author         citext NOT NULL DEFAULT '',
+    OtherAuthors   citext NOT NULL DEFAULT '',
+    Title          citext NOT NULL DEFAULT '',
+    SubTitle       citext NOT NULL DEFAULT '',
+    Subject        citext NOT NULL DEFAULT '',
+    Reference      citext NOT NULL DEFAULT '',
+    Status         citext NOT NULL DEFAULT '',
+    Edition        citext NOT NULL DEFAULT '',
+    Publisher      citext NOT NULL DEFAULT '',
+    Pub_Place      citext NOT NULL DEFAULT '',
     Pub_Year       smallint NOT NULL DEFAULT 0,
-    Pages          varchar NOT NULL DEFAULT '',
-    Volume         varchar NOT NULL DEFAULT '',
-    VolumeTitle    varchar NOT NULL DEFAULT '',
-    Source         varchar NOT NULL DEFAULT '',
-    SourcePlace    varchar NOT NULL DEFAULT '',
+    Pages          citext NOT NULL DEFAULT '',
+    Volume         citext NOT NULL DEFAULT '',
+    VolumeTitle    citext NOT NULL DEFAULT '',
+    Source         citext NOT NULL DEFAULT '',
+    SourcePlace    citext NOT NULL DEFAULT '',
     Cost           double precision NOT NULL DEFAULT 0,
-    CostInfo       varchar NOT NULL DEFAULT '',
-    Currency       varchar NOT NULL DEFAULT '',
-    MediumLanguage varchar NOT NULL DEFAULT '',
-    BillNo         varchar NOT NULL DEFAULT '',
+    CostInfo       citext NOT NULL DEFAULT '',
+    Currency       citext NOT NULL DEFAULT '',
+    MediumLanguage citext NOT NULL DEFAULT '',
+    BillNo         citext NOT NULL DEFAULT '',
     BillDate       timestamp,
-    ClassNo        varchar NOT NULL DEFAULT '',
-    BookNo         varchar NOT NULL DEFAULT '',
-    ISBNNo         varchar NOT NULL DEFAULT '',
-    ISSNNo         varchar NOT NULL DEFAULT '',
-    SearchKeys     varchar NOT NULL DEFAULT '',
-    Series         varchar NOT NULL DEFAULT '',
-    SubSeries      varchar NOT NULL DEFAULT '',
-    IndexPlates    varchar NOT NULL DEFAULT '',
-    CDInfo         varchar NOT NULL DEFAULT '',
-    AdditionalInfo varchar NOT NULL DEFAULT '',
-    BookPlace      varchar NOT NULL DEFAULT '',
-    U_ID           varchar NOT NULL DEFAULT '',
-    PrnLang        varchar NOT NULL DEFAULT ''
+    ClassNo        citext NOT NULL DEFAULT '',
+    BookNo         citext NOT NULL DEFAULT '',
+    ISBNNo         citext NOT NULL DEFAULT '',
+    ISSNNo         citext NOT NULL DEFAULT '',
+    SearchKeys     citext NOT NULL DEFAULT '',
+    Series         citext NOT NULL DEFAULT '',
+    SubSeries      citext NOT NULL DEFAULT '',
+    IndexPlates    citext NOT NULL DEFAULT '',
+    CDInfo         citext NOT NULL DEFAULT '',
+    AdditionalInfo citext NOT NULL DEFAULT '',
+    BookPlace      citext NOT NULL DEFAULT '',
+    U_ID           citext NOT NULL DEFAULT '',
+    PrnLang        citext NOT NULL DEFAULT ''
 );
 
 CREATE TABLE L_BooksImage (
@@ -61,40 +64,40 @@ CREATE TABLE L_BooksImage (
 
 -- Magazines, journals, newspapers
 CREATE TABLE L_MagazineFile (
-    Title              varchar NOT NULL DEFAULT '',
+    Title              citext NOT NULL DEFAULT '',
     PublishDate        timestamp NOT NULL,
     SameCopyID         smallint NOT NULL DEFAULT 1,
-    FrequencyofArrival varchar NOT NULL DEFAULT '',
-    Category           varchar NOT NULL DEFAULT '',
-    Volum              varchar NOT NULL DEFAULT '',
-    Place              varchar NOT NULL DEFAULT '',
-    CDInfo             varchar NOT NULL DEFAULT '',
-    Reference          varchar NOT NULL DEFAULT '',
-    PrnLang            varchar NOT NULL DEFAULT '',
+    FrequencyofArrival citext NOT NULL DEFAULT '',
+    Category           citext NOT NULL DEFAULT '',
+    Volum              citext NOT NULL DEFAULT '',
+    Place              citext NOT NULL DEFAULT '',
+    CDInfo             citext NOT NULL DEFAULT '',
+    Reference          citext NOT NULL DEFAULT '',
+    PrnLang            citext NOT NULL DEFAULT '',
     PRIMARY KEY (Title, PublishDate, SameCopyID)
 );
 
 CREATE TABLE L_JournalFile (
-    Title              varchar NOT NULL DEFAULT '',
+    Title              citext NOT NULL DEFAULT '',
     PublishDate        timestamp NOT NULL,
     SameCopyID         smallint NOT NULL DEFAULT 1,
-    FrequencyofArrival varchar NOT NULL DEFAULT '',
-    Category           varchar NOT NULL DEFAULT '',
-    Volum              varchar NOT NULL DEFAULT '',
-    Place              varchar NOT NULL DEFAULT '',
-    CDInfo             varchar NOT NULL DEFAULT '',
-    Reference          varchar NOT NULL DEFAULT '',
-    PrnLang            varchar NOT NULL DEFAULT '',
+    FrequencyofArrival citext NOT NULL DEFAULT '',
+    Category           citext NOT NULL DEFAULT '',
+    Volum              citext NOT NULL DEFAULT '',
+    Place              citext NOT NULL DEFAULT '',
+    CDInfo             citext NOT NULL DEFAULT '',
+    Reference          citext NOT NULL DEFAULT '',
+    PrnLang            citext NOT NULL DEFAULT '',
     PRIMARY KEY (Title, PublishDate, SameCopyID)
 );
 
 CREATE TABLE L_NewspaperFile (
-    NewspaperName  varchar NOT NULL DEFAULT '',
+    NewspaperName  citext NOT NULL DEFAULT '',
     PublishDate    timestamp NOT NULL,
     SameCopyID     smallint NOT NULL DEFAULT 1,
-    MediumLanguage varchar NOT NULL DEFAULT '',
-    Place          varchar NOT NULL DEFAULT '',
-    PrnLang        varchar NOT NULL DEFAULT '',
+    MediumLanguage citext NOT NULL DEFAULT '',
+    Place          citext NOT NULL DEFAULT '',
+    PrnLang        citext NOT NULL DEFAULT '',
     PRIMARY KEY (NewspaperName, PublishDate, SameCopyID)
 );
 
@@ -103,192 +106,192 @@ CREATE TABLE L_IssueReturnRegister (
     TransSeqDt     timestamp NOT NULL,
     IssuedDate     timestamp NOT NULL,
     AccessionNo    bigint NOT NULL,
-    MemberType     varchar NOT NULL DEFAULT '',
+    MemberType     citext NOT NULL DEFAULT '',
     MemberID       bigint NOT NULL,
     ForDays        smallint NOT NULL DEFAULT 0,
-    IsReturned     varchar NOT NULL DEFAULT 'N',
+    IsReturned     citext NOT NULL DEFAULT 'N',
     ReturnedDate   timestamp,
     LateFine       double precision NOT NULL DEFAULT 0,
-    IssuedByUser   varchar NOT NULL DEFAULT '',
-    ReturnedToUser varchar NOT NULL DEFAULT ''
+    IssuedByUser   citext NOT NULL DEFAULT '',
+    ReturnedToUser citext NOT NULL DEFAULT ''
 );
 
 CREATE TABLE L_MagazineIssueReturn (
     TransSeqDt     timestamp NOT NULL,
     IssuedDate     timestamp NOT NULL,
-    Title          varchar NOT NULL DEFAULT '',
+    Title          citext NOT NULL DEFAULT '',
     PublishDate    timestamp NOT NULL,
     SameCopyID     smallint NOT NULL DEFAULT 1,
-    MemberType     varchar NOT NULL DEFAULT '',
+    MemberType     citext NOT NULL DEFAULT '',
     MemberID       bigint NOT NULL,
     ForDays        smallint NOT NULL DEFAULT 0,
-    IsReturned     varchar NOT NULL DEFAULT 'N',
+    IsReturned     citext NOT NULL DEFAULT 'N',
     ReturnedDate   timestamp,
     LateFine       double precision NOT NULL DEFAULT 0,
-    IssuedByUser   varchar NOT NULL DEFAULT '',
-    ReturnedToUser varchar NOT NULL DEFAULT ''
+    IssuedByUser   citext NOT NULL DEFAULT '',
+    ReturnedToUser citext NOT NULL DEFAULT ''
 );
 
 CREATE TABLE L_JournalIssueReturn (
     TransSeqDt     timestamp NOT NULL,
     IssuedDate     timestamp NOT NULL,
-    Title          varchar NOT NULL DEFAULT '',
+    Title          citext NOT NULL DEFAULT '',
     PublishDate    timestamp NOT NULL,
     SameCopyID     smallint NOT NULL DEFAULT 1,
-    MemberType     varchar NOT NULL DEFAULT '',
+    MemberType     citext NOT NULL DEFAULT '',
     MemberID       bigint NOT NULL,
     ForDays        smallint NOT NULL DEFAULT 0,
-    IsReturned     varchar NOT NULL DEFAULT 'N',
+    IsReturned     citext NOT NULL DEFAULT 'N',
     ReturnedDate   timestamp,
     LateFine       double precision NOT NULL DEFAULT 0,
-    IssuedByUser   varchar NOT NULL DEFAULT '',
-    ReturnedToUser varchar NOT NULL DEFAULT ''
+    IssuedByUser   citext NOT NULL DEFAULT '',
+    ReturnedToUser citext NOT NULL DEFAULT ''
 );
 
 CREATE TABLE L_NewspaperIssueReturn (
     TransSeqDt     timestamp NOT NULL,
     IssuedDate     timestamp NOT NULL,
-    NewspaperName  varchar NOT NULL DEFAULT '',
+    NewspaperName  citext NOT NULL DEFAULT '',
     PublishDate    timestamp NOT NULL,
     SameCopyID     smallint NOT NULL DEFAULT 1,
-    MemberType     varchar NOT NULL DEFAULT '',
+    MemberType     citext NOT NULL DEFAULT '',
     MemberID       bigint NOT NULL,
     ForDays        smallint NOT NULL DEFAULT 0,
-    IsReturned     varchar NOT NULL DEFAULT 'N',
+    IsReturned     citext NOT NULL DEFAULT 'N',
     ReturnedDate   timestamp,
     LateFine       double precision NOT NULL DEFAULT 0,
-    IssuedByUser   varchar NOT NULL DEFAULT '',
-    ReturnedToUser varchar NOT NULL DEFAULT ''
+    IssuedByUser   citext NOT NULL DEFAULT '',
+    ReturnedToUser citext NOT NULL DEFAULT ''
 );
 
 -- Members and fines
 CREATE TABLE L_MemberType (
-    MemberType      varchar PRIMARY KEY,
+    MemberType      citext PRIMARY KEY,
     MaxNoBooks      smallint NOT NULL DEFAULT 0,
     MaxNoDays       smallint NOT NULL DEFAULT 0,
-    IsFineCharged   varchar NOT NULL DEFAULT 'N',
+    IsFineCharged   citext NOT NULL DEFAULT 'N',
     Rupees1         double precision NOT NULL DEFAULT 0,
     TillDays1       smallint NOT NULL DEFAULT 0,
-    IsChargePerDay1 varchar NOT NULL DEFAULT 'N',
+    IsChargePerDay1 citext NOT NULL DEFAULT 'N',
     Rupees2         double precision NOT NULL DEFAULT 0,
     TillDays2       smallint NOT NULL DEFAULT 0,
-    IsChargePerDay2 varchar NOT NULL DEFAULT 'N',
+    IsChargePerDay2 citext NOT NULL DEFAULT 'N',
     Rupees3         double precision NOT NULL DEFAULT 0,
-    IsChargePerDay3 varchar NOT NULL DEFAULT 'N'
+    IsChargePerDay3 citext NOT NULL DEFAULT 'N'
 );
 
 CREATE TABLE L_Members (
     MemberID       bigint NOT NULL,
-    MemberType     varchar NOT NULL,
-    MemberName     varchar NOT NULL DEFAULT '',
-    FatherName     varchar NOT NULL DEFAULT '',
-    Branch         varchar NOT NULL DEFAULT '',
-    Address        varchar NOT NULL DEFAULT '',
-    City           varchar NOT NULL DEFAULT '',
-    State          varchar NOT NULL DEFAULT '',
-    Contact_No1    varchar NOT NULL DEFAULT '',
-    Contact_No2    varchar NOT NULL DEFAULT '',
+    MemberType     citext NOT NULL,
+    MemberName     citext NOT NULL DEFAULT '',
+    FatherName     citext NOT NULL DEFAULT '',
+    Branch         citext NOT NULL DEFAULT '',
+    Address        citext NOT NULL DEFAULT '',
+    City           citext NOT NULL DEFAULT '',
+    State          citext NOT NULL DEFAULT '',
+    Contact_No1    citext NOT NULL DEFAULT '',
+    Contact_No2    citext NOT NULL DEFAULT '',
     FineOpBal      double precision NOT NULL DEFAULT 0,
-    AdditionalInfo varchar NOT NULL DEFAULT '',
+    AdditionalInfo citext NOT NULL DEFAULT '',
     PRIMARY KEY (MemberType, MemberID)
 );
 
 CREATE TABLE L_FineSubmission (
     ReceiptDate timestamp NOT NULL,
-    ReceiptNo   varchar NOT NULL DEFAULT '',
-    UserID      varchar NOT NULL DEFAULT '',
+    ReceiptNo   citext NOT NULL DEFAULT '',
+    UserID      citext NOT NULL DEFAULT '',
     FineAmount  double precision NOT NULL DEFAULT 0,
-    MemberType  varchar NOT NULL DEFAULT '',
+    MemberType  citext NOT NULL DEFAULT '',
     MemberID    bigint NOT NULL,
     TransSeqDt  timestamp NOT NULL
 );
 
 -- Print languages (FontSize is read with GetByte)
 CREATE TABLE L_Language (
-    PrintLanguage varchar PRIMARY KEY,
-    FontFace      varchar NOT NULL DEFAULT '',
+    PrintLanguage citext PRIMARY KEY,
+    FontFace      citext NOT NULL DEFAULT '',
     FontSize      smallint NOT NULL DEFAULT 12
 );
 
 -- Users, services and rights
 CREATE TABLE P_User (
-    U_ID     varchar PRIMARY KEY,
-    U_Name   varchar NOT NULL DEFAULT '',
-    U_Type   varchar NOT NULL DEFAULT 'O',
-    Password varchar NOT NULL DEFAULT '',
-    Active   varchar NOT NULL DEFAULT 'Y'
+    U_ID     citext PRIMARY KEY,
+    U_Name   citext NOT NULL DEFAULT '',
+    U_Type   citext NOT NULL DEFAULT 'O',
+    Password citext NOT NULL DEFAULT '',
+    Active   citext NOT NULL DEFAULT 'Y'
 );
 
 -- DefaultPermission and Allowed hold '1' or '0'; the other flags 'Y' or 'N'.
 CREATE TABLE P_Services (
     ServiceNo         smallint PRIMARY KEY,
-    ServiceName       varchar NOT NULL DEFAULT '',
-    DefaultPermission varchar NOT NULL DEFAULT '0',
-    AddNew            varchar NOT NULL DEFAULT 'N',
-    Mod               varchar NOT NULL DEFAULT 'N',
-    Del               varchar NOT NULL DEFAULT 'N',
-    Disp              varchar NOT NULL DEFAULT 'N',
-    Prn               varchar NOT NULL DEFAULT 'N',
-    PrnDupt           varchar NOT NULL DEFAULT 'N'
+    ServiceName       citext NOT NULL DEFAULT '',
+    DefaultPermission citext NOT NULL DEFAULT '0',
+    AddNew            citext NOT NULL DEFAULT 'N',
+    Mod               citext NOT NULL DEFAULT 'N',
+    Del               citext NOT NULL DEFAULT 'N',
+    Disp              citext NOT NULL DEFAULT 'N',
+    Prn               citext NOT NULL DEFAULT 'N',
+    PrnDupt           citext NOT NULL DEFAULT 'N'
 );
 
 CREATE TABLE P_ServiceAuthentication (
     ServiceNo smallint NOT NULL,
-    U_ID      varchar NOT NULL,
-    Allowed   varchar NOT NULL DEFAULT '0',
-    AddNew    varchar NOT NULL DEFAULT 'N',
-    Mod       varchar NOT NULL DEFAULT 'N',
-    Del       varchar NOT NULL DEFAULT 'N',
-    Disp      varchar NOT NULL DEFAULT 'N',
-    Prn       varchar NOT NULL DEFAULT 'N',
-    PrnDupt   varchar NOT NULL DEFAULT 'N',
+    U_ID      citext NOT NULL,
+    Allowed   citext NOT NULL DEFAULT '0',
+    AddNew    citext NOT NULL DEFAULT 'N',
+    Mod       citext NOT NULL DEFAULT 'N',
+    Del       citext NOT NULL DEFAULT 'N',
+    Disp      citext NOT NULL DEFAULT 'N',
+    Prn       citext NOT NULL DEFAULT 'N',
+    PrnDupt   citext NOT NULL DEFAULT 'N',
     PRIMARY KEY (U_ID, ServiceNo)
 );
 
 -- Settings ('**' is the U_ID of settings shared by all users)
 CREATE TABLE P_EnvironmentSetup (
-    U_ID        varchar NOT NULL,
-    FieldDetail varchar NOT NULL,
-    FieldValue  varchar NOT NULL DEFAULT '',
+    U_ID        citext NOT NULL,
+    FieldDetail citext NOT NULL,
+    FieldValue  citext NOT NULL DEFAULT '',
     PRIMARY KEY (U_ID, FieldDetail)
 );
 
 CREATE TABLE P_PrintSetupEnvironment (
-    SetupFor    varchar NOT NULL,
-    FieldDetail varchar NOT NULL,
-    FieldValue  varchar NOT NULL DEFAULT '',
+    SetupFor    citext NOT NULL,
+    FieldDetail citext NOT NULL,
+    FieldValue  citext NOT NULL DEFAULT '',
     PRIMARY KEY (SetupFor, FieldDetail)
 );
 
 CREATE TABLE P_SymbleMap (
-    PrintLanguage  varchar NOT NULL,
-    EnglishSymble  varchar NOT NULL,
-    LanguageSymble varchar NOT NULL DEFAULT '',
+    PrintLanguage  citext NOT NULL,
+    EnglishSymble  citext NOT NULL,
+    LanguageSymble citext NOT NULL DEFAULT '',
     PRIMARY KEY (PrintLanguage, EnglishSymble)
 );
 
 -- Pictures
 CREATE TABLE P_Photograph (
     MemberID      bigint NOT NULL,
-    MemberType    varchar NOT NULL,
+    MemberType    citext NOT NULL,
     PassportPhoto bytea,
     StampPhoto    bytea,
     PRIMARY KEY (MemberType, MemberID)
 );
 
 CREATE TABLE P_UsedPicture (
-    PictureID varchar PRIMARY KEY,
+    PictureID citext PRIMARY KEY,
     Picture   bytea
 );
 
 CREATE TABLE P_WriteoffBooks (
     AccessionNo bigint PRIMARY KEY,
-    Narration   varchar NOT NULL DEFAULT ''
+    Narration   citext NOT NULL DEFAULT ''
 );
 
 -- One-row table for "Select GetDate() From P_Duel".
 CREATE TABLE P_Duel (
-    Dummy varchar NOT NULL DEFAULT 'X'
+    Dummy citext NOT NULL DEFAULT 'X'
 );
 
 -- Seed data

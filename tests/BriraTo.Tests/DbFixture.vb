@@ -19,6 +19,22 @@ Public Class DbFixture
         G__CURRENT_UID = "ADMIN"
         G__CUR_DATE = Today
     End Sub
+
+    ''' <summary>
+    ''' Runs SQL, through the program's own OleDb classes, with ? markers bound to values in order and gives the first column of the first
+    ''' row (Nothing when there is no row).
+    ''' </summary>
+    Public Shared Function Sql(ByVal Text As String, ByVal ParamArray Values() As Object) As Object
+        Dim Program As Reflection.Assembly = GetType(BriraTo.frmMenu).Assembly
+        Dim Con As Object = Activator.CreateInstance(Program.GetType("System.Data.OleDb.OleDbConnection"), ConString)
+        Con.Open()
+        Dim Cmd As Object = Activator.CreateInstance(Program.GetType("System.Data.OleDb.OleDbCommand"), Text, Con)
+        For Each v As Object In Values
+            Cmd.Parameters.AddWithValue("@p", v)
+        Next
+        Sql = Cmd.ExecuteScalar
+        Con.Close()
+    End Function
 End Class
 
 <CollectionDefinition("db")>
