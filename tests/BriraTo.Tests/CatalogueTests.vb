@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.IO
 Imports System.Reflection
 
@@ -11,18 +10,9 @@ Public Class CatalogueTests
     Private Shared ReadOnly PubDate As New Date(2026, 11, 2)
 
     Public Sub New(ByVal db As DbFixture)
+        ' The forms are MDI children; they are shown only inside a shown container.
+        If Not BriraTo.My.MyProject.Forms.MDIParent1.Visible Then BriraTo.My.MyProject.Forms.MDIParent1.Show()
     End Sub
-
-    Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray args() As Object) As Object
-        Dim con As New OleDbConnection With {.ConnectionString = ConString}
-        con.Open()
-        Dim cmd As New OleDbCommand(sql, con)
-        For Each a As Object In args
-            cmd.Parameters.Add(New OleDbParameter("@p", a))
-        Next
-        Scalar = cmd.ExecuteScalar()
-        con.Close()
-    End Function
 
     Private Shared Function C(ByVal f As Form, ByVal name As String) As Control
         Return f.Controls.Find(name, True)(0)
@@ -48,7 +38,7 @@ Public Class CatalogueTests
 
     Private Shared Sub CloseForms()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Name <> "MDIParent1" Then f.Close()
+            If f.Name <> "MDIParent1" And f.Name <> "frmMenu" Then f.Close()
         Next
     End Sub
 
@@ -73,22 +63,22 @@ Public Class CatalogueTests
             Dim f As Form = OpenCopy(NewForm(), nameBox, name, copy)
             Assert.Equal("NEW", C(f, "txtOperation").Text)
             C(f, "cmbPlace").Text = "Rack " & copy
-            Save(f)
+            Assert.Equal("Do you want to save this record?", Save(f))
             CloseForms()
-            Assert.Equal("Rack " & copy, Scalar(sqlPlace, name, PubDate, copy))
+            Assert.Equal("Rack " & copy, DbFixture.Sql(sqlPlace, name, PubDate, copy))
         Next
         Dim g As Form = OpenCopy(NewForm(), nameBox, name, 2)
         Assert.Equal("MODIFY", C(g, "txtOperation").Text)
         Assert.Equal("Rack 2", C(g, "cmbPlace").Text)
         C(g, "cmbPlace").Text = "Shelf 9"
-        Save(g)
+        Assert.Equal("Do you want to save the changes?", Save(g))
         CloseForms()
-        Assert.Equal("Shelf 9", Scalar(sqlPlace, name, PubDate, 2))
-        Assert.Equal("English", Scalar("Select PrnLang From " & table & " Where " & nameCol & "=? And SameCopyID=2", name))
+        Assert.Equal("Shelf 9", DbFixture.Sql(sqlPlace, name, PubDate, 2))
+        Assert.Equal("English", DbFixture.Sql("Select PrnLang From " & table & " Where " & nameCol & "=? And SameCopyID=2", name))
         Save(OpenCopy(NewForm(), nameBox, name, 2), Keys.D)
         CloseForms()
-        Assert.Null(Scalar(sqlPlace, name, PubDate, 2))
-        Assert.Equal("Rack 1", Scalar(sqlPlace, name, PubDate, 1))
+        Assert.Null(DbFixture.Sql(sqlPlace, name, PubDate, 2))
+        Assert.Equal("Rack 1", DbFixture.Sql(sqlPlace, name, PubDate, 1))
     End Sub
 
     <Fact>
@@ -112,13 +102,13 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub MagazineCopyOnLoanIsNotDeletedAndAStoredCopyIsNotAddedAgain()
-        Scalar("Insert Into L_MagazineFile (Title,PublishDate,SameCopyID,Place,PrnLang) Values(?,?,1,'Rack','English')", "T5-Loaned", PubDate)
-        Scalar("Insert Into L_MagazineIssueReturn (TransSeqDt,IssuedDate,Title,PublishDate,SameCopyID,MemberType,MemberID,ForDays,IsReturned,ReturnedDate,LateFine,IssuedByUser,ReturnedToUser) Values(?,?,?,?,1,'T5',5001,7,'N',?,0,'ADMIN',' ')", Now, Today, "T5-Loaned", PubDate, Today)
+        DbFixture.Sql("Insert Into L_MagazineFile (Title,PublishDate,SameCopyID,Place,PrnLang) Values(?,?,1,'Rack','English')", "T5-Loaned", PubDate)
+        DbFixture.Sql("Insert Into L_MagazineIssueReturn (TransSeqDt,IssuedDate,Title,PublishDate,SameCopyID,MemberType,MemberID,ForDays,IsReturned,ReturnedDate,LateFine,IssuedByUser,ReturnedToUser) Values(?,?,?,?,1,'T5',5001,7,'N',?,0,'ADMIN',' ')", Now, Today, "T5-Loaned", PubDate, Today)
         Dim f As Form = OpenCopy(New frmMagazineEntry, "cmbTitle", "T5-Loaned", 1)
         Assert.Contains("Deletion Ristricted", Save(f, Keys.D))
         Assert.Equal("MODIFY", C(f, "txtOperation").Text)
         CloseForms()
-        Assert.Equal("Rack", Scalar("Select Place From L_MagazineFile Where Title=?", "T5-Loaned"))
+        Assert.Equal("Rack", DbFixture.Sql("Select Place From L_MagazineFile Where Title=?", "T5-Loaned"))
         ' The same key typed into a new form while it is in NEW mode is refused.
         Dim g As New frmMagazineEntry With {.byteOperation = 1}
         g.Show()
@@ -126,7 +116,7 @@ Public Class CatalogueTests
         g.dtPublishDate.Value = PubDate
         g.txtCopyID.Text = "1"
         Assert.Contains("Already Exists", Save(g))
-        Assert.Equal(1, CInt(Scalar("Select Count(*) From L_MagazineFile Where Title=?", "T5-Loaned")))
+        Assert.Equal(1, CInt(DbFixture.Sql("Select Count(*) From L_MagazineFile Where Title=?", "T5-Loaned")))
         CloseForms()
     End Sub
 
@@ -135,7 +125,7 @@ Public Class CatalogueTests
         Dim f As New frmBooksEntry With {.byteOperation = 1}
         f.Show()
         f.chkAuto.Checked = True
-        Assert.Equal(CLng(Scalar("Select Max(AccessionNo) From L_AccessionRegister")) + 1, CLng(f.txtAccessionNumber.Text))
+        Assert.Equal(CLng(DbFixture.Sql("Select Max(AccessionNo) From L_AccessionRegister")) + 1, CLng(f.txtAccessionNumber.Text))
         f.chkAuto.Checked = False
         f.txtAccessionNumber.Text = "5001"
         f.cmbTitle.Text = "T5-Book"
@@ -143,32 +133,32 @@ Public Class CatalogueTests
         f.txtNoofBooks.Text = "3"
         Save(f)
         CloseForms()
-        Assert.Equal(3, CInt(Scalar("Select Count(*) From L_AccessionRegister Where Title=? And AccessionNo Between 5001 And 5003", "T5-Book")))
+        Assert.Equal(3, CInt(DbFixture.Sql("Select Count(*) From L_AccessionRegister Where Title=? And AccessionNo Between 5001 And 5003", "T5-Book")))
         Dim g As New frmBooksEntry With {.byteOperation = 2, .lngAccessionNo = 5002}
         g.Show()
         Assert.Equal("T5-Book", g.cmbTitle.Text)
         g.txtEdition.Text = "Second"
         Save(g)
         CloseForms()
-        Assert.Equal("Second", Scalar("Select Edition From L_AccessionRegister Where AccessionNo=5002"))
+        Assert.Equal("Second", DbFixture.Sql("Select Edition From L_AccessionRegister Where AccessionNo=5002"))
         Dim h As New frmBooksEntry With {.byteOperation = 2, .lngAccessionNo = 5002}
         h.Show()
         CtrlKey(h, Keys.PageDown, Keys.None)
         Assert.Equal("5003", h.txtAccessionNumber.Text)
         Save(h, Keys.D)
         CloseForms()
-        Assert.Equal(2, CInt(Scalar("Select Count(*) From L_AccessionRegister Where Title=?", "T5-Book")))
+        Assert.Equal(2, CInt(DbFixture.Sql("Select Count(*) From L_AccessionRegister Where Title=?", "T5-Book")))
     End Sub
 
     <Fact>
     Public Sub IssuedBookIsNotDeleted()
-        Scalar("Insert Into L_AccessionRegister (AccessionNo,Title,PurDate) Values(5010,'T5-Lent',?)", Today)
-        Scalar("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned) Values(?,?,5010,'T5',5010,7,'N')", Now, Today)
+        DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,PurDate) Values(5010,'T5-Lent',?)", Today)
+        DbFixture.Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned) Values(?,?,5010,'T5',5010,7,'N')", Now, Today)
         Dim f As New frmBooksEntry With {.byteOperation = 2, .lngAccessionNo = 5010}
         f.Show()
         Assert.Contains("Deletion Ristricted", Save(f, Keys.D))
         CloseForms()
-        Assert.Equal("T5-Lent", Scalar("Select Title From L_AccessionRegister Where AccessionNo=5010"))
+        Assert.Equal("T5-Lent", DbFixture.Sql("Select Title From L_AccessionRegister Where AccessionNo=5010"))
     End Sub
 
     Private Shared Function MakePng(ByVal w As Integer) As String
@@ -181,9 +171,9 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub ImageManagementSavesAndShowsBookCoverMemberPhotoAndUsedPicture()
-        Scalar("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5020,'T5-Pictured','A5',?)", Today)
-        Scalar("Insert Into L_MemberType (MemberType) Values('T5')")
-        Scalar("Insert Into L_Members (MemberID,MemberType,MemberName) Values(5020,'T5','M5')")
+        DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5020,'T5-Pictured','A5',?)", Today)
+        DbFixture.Sql("Insert Into L_MemberType (MemberType) Values('T5')")
+        DbFixture.Sql("Insert Into L_Members (MemberID,MemberType,MemberName) Values(5020,'T5','M5')")
         Dim f As New frmImageManagement
         f.Show()
         f.txtAccessionNo.Text = "5020"
@@ -224,7 +214,7 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub WriteoffChangesStatusNarrationAndIsDeleted()
-        Scalar("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5030,'T5-Old','A5',?)", Today)
+        DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5030,'T5-Old','A5',?)", Today)
         Dim f As New frmWriteoffBooks
         f.Show()
         f.txtAccessionNumber.Text = "5030"
@@ -234,7 +224,7 @@ Public Class CatalogueTests
         Assert.Equal("Write-off", getBookStatus(5030))
         f.txtNarration.Text = "Torn cover"
         Save(f)
-        Assert.Equal("Torn cover", Scalar("Select Narration From P_WriteoffBooks Where AccessionNo=5030"))
+        Assert.Equal("Torn cover", DbFixture.Sql("Select Narration From P_WriteoffBooks Where AccessionNo=5030"))
         Save(f, Keys.D)
         f.Close()
         Assert.Equal("Available", getBookStatus(5030))
@@ -242,8 +232,8 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub BookOnLoanIsNotWrittenOff()
-        Scalar("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5031,'T5-Out','A5',?)", Today)
-        Scalar("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned) Values(?,?,5031,'T5',5031,7,'N')", Now, Today)
+        DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5031,'T5-Out','A5',?)", Today)
+        DbFixture.Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned) Values(?,?,5031,'T5',5031,7,'N')", Now, Today)
         Dim f As New frmWriteoffBooks
         f.Show()
         f.txtAccessionNumber.Text = "5031"
@@ -251,6 +241,6 @@ Public Class CatalogueTests
         f.txtNarration.Text = "Lost"
         Assert.Contains("can not write-off", Save(f))
         f.Close()
-        Assert.Null(Scalar("Select Narration From P_WriteoffBooks Where AccessionNo=5031"))
+        Assert.Null(DbFixture.Sql("Select Narration From P_WriteoffBooks Where AccessionNo=5031"))
     End Sub
 End Class
