@@ -4,8 +4,14 @@
 ''' </summary>
 Public Class frmMenu
 
-    Private Sub frmMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub New()
+        InitializeComponent()
+        ' Set here rather than in Load: under Mono a form made an MDI child during its own Load
+        ' is loaded a second time.
         Me.MdiParent = MDIParent1
+    End Sub
+
+    Private Sub frmMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not OpenConnection() Then
             MsgBox("Fail to make connection to the Database Server.", MsgBoxStyle.Critical)
             End

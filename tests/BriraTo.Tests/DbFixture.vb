@@ -21,6 +21,30 @@ Public Class DbFixture
     End Sub
 
     ''' <summary>
+    ''' Starts the program on this thread as a user does: the main window opens frmMenu, which
+    ''' connects and asks for the log-in, answered here as ADMIN with password a. Forms opened
+    ''' afterwards are children of a visible main window, as in the program.
+    ''' </summary>
+    Public Shared Sub StartProgram()
+        Dim Main As Form = BriraTo.My.MyProject.Forms.MDIParent1
+        If Main.Visible Then Exit Sub
+        Dim Answered As Boolean
+        G__CONNECTION.Close()
+        Using t As New Threading.Timer(Sub(s)
+                                           Dim f As frmLogin = Application.OpenForms.OfType(Of frmLogin).FirstOrDefault(Function(x) x.Visible)
+                                           If f Is Nothing Or Answered Then Exit Sub
+                                           Answered = True
+                                           f.BeginInvoke(New MethodInvoker(Sub()
+                                                                               f.txtUserID.Text = "ADMIN" : f.txtPassword.Text = "a"
+                                                                               f.cmdOK.PerformClick()
+                                                                           End Sub))
+                                       End Sub, Nothing, 50, 50)
+            Main.Show()
+        End Using
+        G__CUR_DATE = Today
+    End Sub
+
+    ''' <summary>
     ''' Runs SQL, through the program's own OleDb classes, with ? markers bound to values in order and gives the first column of the first
     ''' row (Nothing when there is no row).
     ''' </summary>
