@@ -11,7 +11,7 @@ Public Class CatalogueTests
 
     Public Sub New(ByVal db As DbFixture)
         ' The forms are MDI children; they are shown only inside a shown container.
-        If Not BriraTo.My.MyProject.Forms.MDIParent1.Visible Then BriraTo.My.MyProject.Forms.MDIParent1.Show()
+        DbFixture.StartProgram()
     End Sub
 
     Private Shared Function C(ByVal f As Form, ByVal name As String) As Control
@@ -29,6 +29,7 @@ Public Class CatalogueTests
 
     ''' <summary>Saves through the Save button, answering Yes; returns the message texts.</summary>
     Private Shared Function Save(ByVal f As Form, Optional ByVal key As Keys = Keys.S) As String
+        Application.DoEvents()
         Using box As New MsgBoxCatcher(DialogResult.Yes)
             CtrlKey(f, key)
             Application.DoEvents()
@@ -36,16 +37,33 @@ Public Class CatalogueTests
         End Using
     End Function
 
+    ''' <summary>Shows the form and lets Mono finish making it an MDI child (which loads it again).</summary>
+    Private Shared Sub Open(ByVal f As Form)
+        f.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The books entry form from the menu, with an accession number typed and left.</summary>
+    Private Shared Function OpenBook(ByVal AccNo As Long) As frmBooksEntry
+        Dim f As New frmBooksEntry With {.byteOperation = 1}
+        Open(f)
+        f.txtAccessionNumber.Text = AccNo
+        Run(f, "txtAccessionNumber_LostFocus", f, EventArgs.Empty)
+        Return f
+    End Function
+
     Private Shared Sub CloseForms()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Name <> "MDIParent1" And f.Name <> "frmMenu" Then f.Close()
         Next
+        ' Under Mono the closing messages must be handled before the next message box shows.
+        Application.DoEvents()
     End Sub
 
     ''' <summary>A new entry form with the copy's key typed in (and looked up, as leaving Copy ID does).</summary>
     Private Shared Function OpenCopy(ByVal f As Form, ByVal nameBox As String, ByVal name As String, ByVal copy As Integer) As Form
         CObj(f).byteOperation = 1
-        f.Show()
+        Open(f)
         C(f, nameBox).Text = name
         CType(C(f, "dtPublishDate"), DateTimePicker).Value = PubDate
         C(f, "txtCopyID").Text = copy
@@ -111,7 +129,7 @@ Public Class CatalogueTests
         Assert.Equal("Rack", DbFixture.Sql("Select Place From L_MagazineFile Where Title=?", "T5-Loaned"))
         ' The same key typed into a new form while it is in NEW mode is refused.
         Dim g As New frmMagazineEntry With {.byteOperation = 1}
-        g.Show()
+        Open(g)
         g.cmbTitle.Text = "T5-Loaned"
         g.dtPublishDate.Value = PubDate
         g.txtCopyID.Text = "1"
@@ -123,9 +141,9 @@ Public Class CatalogueTests
     <Fact>
     Public Sub BooksEntryAddsSeveralCopiesModifiesPagesAndDeletes()
         Dim f As New frmBooksEntry With {.byteOperation = 1}
-        f.Show()
+        Open(f)
         f.chkAuto.Checked = True
-        Assert.Equal(CLng(DbFixture.Sql("Select Max(AccessionNo) From L_AccessionRegister")) + 1, CLng(f.txtAccessionNumber.Text))
+        Assert.Equal(Val(DbFixture.Sql("Select Max(AccessionNo) From L_AccessionRegister").ToString) + 1, CLng(f.txtAccessionNumber.Text))
         f.chkAuto.Checked = False
         f.txtAccessionNumber.Text = "5001"
         f.cmbTitle.Text = "T5-Book"
@@ -134,15 +152,13 @@ Public Class CatalogueTests
         Save(f)
         CloseForms()
         Assert.Equal(3, CInt(DbFixture.Sql("Select Count(*) From L_AccessionRegister Where Title=? And AccessionNo Between 5001 And 5003", "T5-Book")))
-        Dim g As New frmBooksEntry With {.byteOperation = 2, .lngAccessionNo = 5002}
-        g.Show()
+        Dim g As frmBooksEntry = OpenBook(5002)
         Assert.Equal("T5-Book", g.cmbTitle.Text)
         g.txtEdition.Text = "Second"
         Save(g)
         CloseForms()
         Assert.Equal("Second", DbFixture.Sql("Select Edition From L_AccessionRegister Where AccessionNo=5002"))
-        Dim h As New frmBooksEntry With {.byteOperation = 2, .lngAccessionNo = 5002}
-        h.Show()
+        Dim h As frmBooksEntry = OpenBook(5002)
         CtrlKey(h, Keys.PageDown, Keys.None)
         Assert.Equal("5003", h.txtAccessionNumber.Text)
         Save(h, Keys.D)
@@ -154,8 +170,7 @@ Public Class CatalogueTests
     Public Sub IssuedBookIsNotDeleted()
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,PurDate) Values(5010,'T5-Lent',?)", Today)
         DbFixture.Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned) Values(?,?,5010,'T5',5010,7,'N')", Now, Today)
-        Dim f As New frmBooksEntry With {.byteOperation = 2, .lngAccessionNo = 5010}
-        f.Show()
+        Dim f As frmBooksEntry = OpenBook(5010)
         Assert.Contains("Deletion Ristricted", Save(f, Keys.D))
         CloseForms()
         Assert.Equal("T5-Lent", DbFixture.Sql("Select Title From L_AccessionRegister Where AccessionNo=5010"))
@@ -175,7 +190,7 @@ Public Class CatalogueTests
         DbFixture.Sql("Insert Into L_MemberType (MemberType) Values('T5')")
         DbFixture.Sql("Insert Into L_Members (MemberID,MemberType,MemberName) Values(5020,'T5','M5')")
         Dim f As New frmImageManagement
-        f.Show()
+        Open(f)
         f.txtAccessionNo.Text = "5020"
         Run(f, "txtAccessionNo_LostFocus", f, EventArgs.Empty)
         f.picBookImage.ImageLocation = MakePng(41)
@@ -191,23 +206,26 @@ Public Class CatalogueTests
             Run(f, "cmdSaveImg_Click", f, EventArgs.Empty)
             Assert.Equal("", box.All)
         End Using
-        f.Close()
+        Assert.Equal("1 1 1", DbFixture.Sql("Select (Select Count(*) From L_BooksImage Where AccessionNumber=5020 And CoverPage Is Not Null) || ' ' || (Select Count(*) From P_Photograph Where MemberID=5020) || ' ' || (Select Count(*) From P_UsedPicture Where PictureID='T5-Logo')"))
+        CloseForms()
         Dim g As New frmImageManagement
-        g.Show()
+        Open(g)
         g.txtAccessionNo.Text = "5020"
         Run(g, "txtAccessionNo_LostFocus", g, EventArgs.Empty)
+        Assert.Equal("MODIFY", g.txtOperation2.Text)
         Assert.Equal(41, g.picBookImage.Image.Width)
         g.cmbMemberType.Text = "T5"
         g.txtMemberID.Text = "5020"
         Run(g, "txtMemberID_LostFocus", g, EventArgs.Empty)
+        Assert.Equal("M5", g.txtMemberName.Text)
         Assert.Equal(42, g.picPhotograph.Image.Width)
         g.txtImageID.Text = "T5-Logo"
+        Assert.Equal("MODIFY", g.txtOperation1.Text)
         Assert.Equal(43, g.picImage.Image.Width)
-        g.Close()
+        CloseForms()
         ' The books entry form shows the cover when Show picture is on.
         G__SHOWCOVERPAGE = "Y"
-        Dim b As New frmBooksEntry With {.byteOperation = 2, .lngAccessionNo = 5020}
-        b.Show()
+        Dim b As frmBooksEntry = OpenBook(5020)
         Assert.Equal(41, b.picCoverPage.Image.Width)
         CloseForms()
     End Sub
@@ -216,7 +234,7 @@ Public Class CatalogueTests
     Public Sub WriteoffChangesStatusNarrationAndIsDeleted()
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5030,'T5-Old','A5',?)", Today)
         Dim f As New frmWriteoffBooks
-        f.Show()
+        Open(f)
         f.txtAccessionNumber.Text = "5030"
         Run(f, "txtAccessionNumber_LostFocus", f, EventArgs.Empty)
         f.txtNarration.Text = "Torn"
@@ -226,7 +244,7 @@ Public Class CatalogueTests
         Save(f)
         Assert.Equal("Torn cover", DbFixture.Sql("Select Narration From P_WriteoffBooks Where AccessionNo=5030"))
         Save(f, Keys.D)
-        f.Close()
+        CloseForms()
         Assert.Equal("Available", getBookStatus(5030))
     End Sub
 
@@ -235,12 +253,12 @@ Public Class CatalogueTests
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5031,'T5-Out','A5',?)", Today)
         DbFixture.Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned) Values(?,?,5031,'T5',5031,7,'N')", Now, Today)
         Dim f As New frmWriteoffBooks
-        f.Show()
+        Open(f)
         f.txtAccessionNumber.Text = "5031"
         Run(f, "txtAccessionNumber_LostFocus", f, EventArgs.Empty)
         f.txtNarration.Text = "Lost"
         Assert.Contains("can not write-off", Save(f))
-        f.Close()
+        CloseForms()
         Assert.Null(DbFixture.Sql("Select Narration From P_WriteoffBooks Where AccessionNo=5031"))
     End Sub
 End Class
