@@ -47,6 +47,27 @@ Public Class DbFixture
     End Sub
 
     ''' <summary>
+    ''' Runs a test's body in a program of its own: on a new thread, whose default form
+    ''' instances are new, after StartProgram. Its failures fail the test.
+    ''' </summary>
+    Public Shared Sub InProgram(ByVal Body As Action)
+        Dim Failure As Exception = Nothing
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              StartProgram()
+                                              Body()
+                                          Catch ex As Exception
+                                              Failure = ex
+                                          End Try
+                                      End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        t.Join()
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    ''' <summary>
     ''' Runs SQL, through the program's own OleDb classes, with ? markers bound to values in order and gives the first column of the first
     ''' row (Nothing when there is no row).
     ''' </summary>

@@ -67,7 +67,10 @@ Public Class StartTests
 
     <Fact>
     Public Sub PasswordChangesOnlyWithTheOldOneAndTwoEqualNewOnes()
-        DbFixture.StartProgram()
+        DbFixture.InProgram(AddressOf ChangePassword)
+    End Sub
+
+    Private Sub ChangePassword()
         DbFixture.Sql("Insert Into P_User (U_ID,U_Name,Password,Active) Values('U4PW','Pass',?,'Y')", Encrypt_v1("old"))
         G__CURRENT_UID = "U4PW"
         Using box As New MsgBoxCatcher

@@ -21,7 +21,7 @@ Public Class MsgBoxCatcher
     Private Sub Look(ByVal state As Object)
         Dim Forms As Form()
         SyncLock Seen
-            Forms = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso f.Visible AndAlso Not Seen.Contains(f)).ToArray()
+            Forms = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso Not Seen.Contains(f)).ToArray()
             Seen.UnionWith(Forms)
         End SyncLock
         For Each f As Form In Forms

@@ -1,0 +1,87 @@
+Imports System.Reflection
+
+''' <summary>
+''' Administration: user management, backup and restore.
+''' </summary>
+<Collection("db")>
+Public Class AdminTests
+    Public Sub New(ByVal db As DbFixture)
+    End Sub
+
+    Private Function SaveUser(ByVal Operation As Byte, ByVal UserID As String, ByVal UserName As String, ByVal Answer As DialogResult) As String
+        Dim f As New frmUserCreation With {.ByteOperation = Operation}
+        f.Show()
+        f.txtUserID.Text = UserID
+        f.GetType().GetMethod("txtUserID_LostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, EventArgs.Empty})
+        f.txtRetypePassword.Select()
+        Application.DoEvents()
+        f.ByteOperation = Operation
+        f.txtUserName.Text = UserName
+        f.txtNewPassword.Text = "pw" : f.txtRetypePassword.Text = "pw"
+        Using box As New MsgBoxCatcher(Answer)
+            f.GetType().GetMethod("SaveData", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+            f.Close()
+            Return box.All
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub UsersAreModifiedAndDeletedButNotAddedPastTheLicence()
+        DbFixture.InProgram(AddressOf UserManagement)
+    End Sub
+
+    Private Sub UserManagement()
+        DbFixture.Sql("Insert Into P_User (U_ID,U_Name,Password,Active) Values('U11A','Old Name','x','Y'),('U11B','Busy','x','Y')")
+        DbFixture.Sql("Insert Into L_FineSubmission (ReceiptDate,UserID,MemberID,TransSeqDt) Values(Now(),'U11B',1,Now())")
+        Assert.StartsWith("Your Licence is Only For 0 Users.", SaveUser(1, "U11NEW", "New", DialogResult.Yes))
+        Assert.False(IsAnyRecord("P_User", "U_ID='U11NEW'"))
+
+        SaveUser(2, "U11A", "New Name", DialogResult.Yes)
+        Assert.Equal("New Name", GetUserNameToCode("U11A"))
+        Assert.Equal("New Name", frmLogin.UserNameFor("U11A", "pw"))
+
+        Assert.Equal("Deletion Ristricted...! You Are Current User.", SaveUser(3, "ADMIN", "Administrator", DialogResult.Yes))
+        G__CURRENT_UID = "U11B"
+        Assert.Equal("Deletion Ristricted...! This Is The Supper Administrator.", SaveUser(3, "ADMIN", "Administrator", DialogResult.Yes))
+        G__CURRENT_UID = "ADMIN"
+        Assert.Equal("Deletion Ristricted...! There are some transaction by this user.", SaveUser(3, "U11B", "Busy", DialogResult.Yes))
+        SaveUser(3, "U11A", "New Name", DialogResult.Yes)
+        Assert.False(IsAnyRecord("P_User", "U_ID='U11A'"))
+        Assert.True(IsAnyRecord("P_User", "U_ID='U11B'"))
+    End Sub
+
+    <Fact>
+    Public Sub ABackupIsRestoredUnderANewName()
+        DbFixture.InProgram(AddressOf BackupAndRestore)
+    End Sub
+
+    Private Sub BackupAndRestore()
+        DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title) Values(1101,'T11-Backup')")
+        Dim File As String = IO.Path.Combine(IO.Path.GetTempPath(), "autolib_t11.bak")
+        Dim Current As String = CStr(DbFixture.Sql("Select current_database()"))
+        Dim Restored As String = Current & "_restored"
+        Using box As New MsgBoxCatcher
+            Dim b As New frmBackupSQLServer
+            b.Show()
+            b.txtDatabaseName.Text = Current : b.lblBackupFile.Text = File
+            b.CmdBackup.PerformClick()
+            Dim r As New frmRestoreToSQLServer
+            r.Show()
+            r.lblBackupFile.Text = File : r.txtDatabaseName.Text = Restored : r.lblDatabaseFolder.Text = IO.Path.GetTempPath()
+            r.CmdRestore.PerformClick()
+            Assert.Equal("Complete Backup Database. | Complete Restoring Database.", box.All)
+        End Using
+        Dim Saved As String = ConString
+        Try
+            ConString = Replace(ConString, "Catalog=" & Mid(ConString, InStr(ConString, "Catalog=") + 8, Len(Current)), "Catalog=" & Restored)
+            Assert.Equal("T11-Backup", DbFixture.Sql("Select Title From L_AccessionRegister Where AccessionNo=1101"))
+        Finally
+            ConString = Saved
+            DbFixture.Sql("Select pg_terminate_backend(pid) From pg_stat_activity Where datname=?", Restored)
+            Dim Master As Object = Activator.CreateInstance(GetType(frmMenu).Assembly.GetType("System.Data.OleDb.OleDbConnection"), MasterDatabaseConString)
+            Master.Open()
+            Activator.CreateInstance(GetType(frmMenu).Assembly.GetType("System.Data.OleDb.OleDbCommand"), "Drop Database " & Restored, Master).ExecuteNonQuery()
+            Master.Close()
+        End Try
+    End Sub
+End Class
