@@ -150,7 +150,7 @@ Public Class MDIParent1
     End Sub
 
     Private Sub mnChangePassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnChangePassword.Click
-        frmChangePassword.Show()
+        ShowChild(frmChangePassword)
 
     End Sub
 
@@ -176,7 +176,7 @@ Public Class MDIParent1
     End Sub
 
     Private Sub ManagePhotographToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        frmImageManagement.Show()
+        ShowChild(frmImageManagement)
     End Sub
 
     Private Sub ConnectionToDatabaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionToDatabaseToolStripMenuItem.Click
@@ -192,7 +192,7 @@ Public Class MDIParent1
     End Sub
 
     Private Sub AutheniticationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutheniticationToolStripMenuItem.Click
-        frmServiceAuthentication.Show()
+        ShowChild(frmServiceAuthentication)
     End Sub
 
     Private Sub BooksEntryToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BooksEntryToolStripMenuItem1.Click
@@ -200,7 +200,7 @@ Public Class MDIParent1
     End Sub
 
     Private Sub ImageManagementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageManagementToolStripMenuItem.Click
-        frmImageManagement.Show()
+        ShowChild(frmImageManagement)
     End Sub
 
     Private Sub mnMemberEntryForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnMemberEntryForm.Click
@@ -363,7 +363,7 @@ Public Class MDIParent1
     End Sub
 
     Private Sub TSImageMngt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSImageMngt.Click
-        frmImageManagement.Show()
+        ShowChild(frmImageManagement)
     End Sub
 
     Private Sub MnBarCodePrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnBarCodePrinting.Click

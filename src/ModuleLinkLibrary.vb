@@ -17,13 +17,22 @@ Module ModuleLinkLibrary
     Public Const GC__DISPLAY As Short = 5
     Public G__tmpMemberType As String
 
+    ''' <summary>
+    ''' Shows a screen as a child of the main window. The parent is set before Show because under
+    ''' Mono a form that becomes an MDI child during its own Load is loaded a second time.
+    ''' </summary>
+    Sub ShowChild(ByVal Child As System.Windows.Forms.Form)
+        Child.MdiParent = MDIParent1
+        Child.Show()
+    End Sub
+
     Sub ShowUserCreationForm(ByVal Operation As Byte)
         ' Declared As Object, so the members below are late bound: a misspelt or missing property
         ' name compiles and fails only at run time when this screen opens.
         Dim objUserCreation As Object = New frmUserCreation()
         ' Set before Show so the value is already in place when the form's Load runs.
         objUserCreation.byteOperation = Operation
-        objUserCreation.Show()
+        ShowChild(objUserCreation)
     End Sub
     Sub ShowSetupForm(ByVal Operation As Byte)
         ' frmSetup is the default instance, so the operation travels through the shared global and
@@ -36,120 +45,120 @@ Module ModuleLinkLibrary
         objBooksEntry.byteOperation = Operation
         ' Zero when the caller passes no accession number.
         objBooksEntry.lngAccessionNo = AccessionNo
-        objBooksEntry.Show()
+        ShowChild(objBooksEntry)
     End Sub
     Sub ShowMemberEntryForm(ByVal Operation As Byte, Optional ByVal strMemberType As String = "", Optional ByVal lngMemberID As Long = 0)
         Dim objMemberEntry As Object = New frmMemberEntry()
         objMemberEntry.byteOperation = Operation
         objMemberEntry.strMemberType = strMemberType
         objMemberEntry.lngMemberID = lngMemberID
-        objMemberEntry.Show()
+        ShowChild(objMemberEntry)
     End Sub
     Sub ShowUpdateStudentInfoForm()
         Dim objUpdateStudentInfo As Object = New frmUpdateStudentInfo()
-        objUpdateStudentInfo.Show()
+        ShowChild(objUpdateStudentInfo)
     End Sub
     Sub ShowMemberTypeForm(ByVal Operation As Byte)
         Dim objMemberType As Object = New frmMembersType()
         objMemberType.byteOperation = Operation
-        objMemberType.Show()
+        ShowChild(objMemberType)
     End Sub
     Sub ShowIssueReturnForm(ByVal Operation As Byte, Optional ByVal AccessionNo As Long = 0)
         Dim objIssueReturn As Object = New frmIssueReturn()
         objIssueReturn.byteOperation = Operation
         objIssueReturn.lngAccessionNo = AccessionNo
-        objIssueReturn.Show()
+        ShowChild(objIssueReturn)
     End Sub
     Sub ShowMagazineEntryForm(ByVal Operation As Byte)
         Dim objMagazineEntry As Object = New frmMagazineEntry()
         objMagazineEntry.byteOperation = Operation
-        objMagazineEntry.Show()
+        ShowChild(objMagazineEntry)
     End Sub
     Sub ShowJournalEntryForm(ByVal Operation As Byte)
         Dim objJournalEntry As Object = New frmJournalEntry()
         objJournalEntry.byteOperation = Operation
-        objJournalEntry.Show()
+        ShowChild(objJournalEntry)
     End Sub
     Sub ShowMagazineIssueReturnForm(ByVal Operation As Byte)
         Dim objMagazineIssueReturn As Object = New frmMagazineIssueReturn()
         objMagazineIssueReturn.byteOperation = Operation
-        objMagazineIssueReturn.Show()
+        ShowChild(objMagazineIssueReturn)
     End Sub
     Sub ShowJournalIssueReturnForm(ByVal Operation As Byte)
         Dim objJournalIssueReturn As Object = New frmJournalIssueReturn()
         objJournalIssueReturn.byteOperation = Operation
-        objJournalIssueReturn.Show()
+        ShowChild(objJournalIssueReturn)
     End Sub
     Sub ShowNewspaperEntryForm(ByVal Operation As Byte)
         Dim objNewspaperEntry As Object = New frmNewspaperEntry()
         objNewspaperEntry.byteOperation = Operation
-        objNewspaperEntry.Show()
+        ShowChild(objNewspaperEntry)
     End Sub
     Sub ShowNewspaperIssueReturnForm(ByVal Operation As Byte)
         Dim objNewspaperIssueReturn As Object = New frmNewspaperIssueReturn()
         objNewspaperIssueReturn.byteOperation = Operation
-        objNewspaperIssueReturn.Show()
+        ShowChild(objNewspaperIssueReturn)
     End Sub
     Sub ShowAuditCheckList()
         Dim objAuditCheckList As Object = New frmAuditCheckList()
-        objAuditCheckList.Show()
+        ShowChild(objAuditCheckList)
     End Sub
     Sub ShowIssuedBookList()
         Dim objIssuedBookList As Object = New frmIssuedBookList()
-        objIssuedBookList.Show()
+        ShowChild(objIssuedBookList)
     End Sub
     Sub ShowFineSubmissionForm(ByVal Operation As Byte)
         Dim objFineSubmission As Object = New frmFineSubmission()
         objFineSubmission.byteOperation = Operation
-        objFineSubmission.Show()
+        ShowChild(objFineSubmission)
     End Sub
     Sub ShowFineDetailsofMember()
         Dim objFineDetailsofMember As Object = New frmFineDetailsofMember()
-        objFineDetailsofMember.Show()
+        ShowChild(objFineDetailsofMember)
     End Sub
     Sub ShowDueBooksOnMember()
         Dim objDueBooksOnMember As Object = New frmDueBooksOnMember()
-        objDueBooksOnMember.Show()
+        ShowChild(objDueBooksOnMember)
     End Sub
     Sub ShowFineListOfAllMember()
         Dim objFineListOfAllMembes As Object = New frmFineListOfAllMembers()
-        objFineListOfAllMembes.Show()
+        ShowChild(objFineListOfAllMembes)
     End Sub
     Sub ShowLibraryCurrentStatus()
         Dim objLibraryCurrentStatus As Object = New frmLibraryCurrentStatus()
-        objLibraryCurrentStatus.Show()
+        ShowChild(objLibraryCurrentStatus)
     End Sub
     Sub ShowCataloging()
         Dim objCatalogs As Object = New frmCataloging()
-        objCatalogs.Show()
+        ShowChild(objCatalogs)
     End Sub
     Sub ShowMembersList()
         Dim objMembersList As Object = New frmMemberList()
-        objMembersList.Show()
+        ShowChild(objMembersList)
     End Sub
     Sub ShowBooksList()
         Dim objBooksList As Object = New frmBooksList()
-        objBooksList.Show()
+        ShowChild(objBooksList)
     End Sub
     Sub ShowMagazinesList()
         Dim objMagazinesList As Object = New frmMagazineList()
-        objMagazinesList.Show()
+        ShowChild(objMagazinesList)
     End Sub
     Sub ShowJournalList()
         Dim objJournalList As Object = New frmJournalList()
-        objJournalList.Show()
+        ShowChild(objJournalList)
     End Sub
     Sub ShowNewspaperList()
         Dim objNewspaperList As Object = New frmNewspapersList()
-        objNewspaperList.Show()
+        ShowChild(objNewspaperList)
     End Sub
     Sub PrintLibraryCard()
         Dim objCardPrinting As Object = New frmCardPrinting()
-        objCardPrinting.Show()
+        ShowChild(objCardPrinting)
     End Sub
     Sub ShowUpdateTransactionForm()
         Dim objUpdateTransaction As Object = New frmUpdateTransaction()
-        objUpdateTransaction.Show()
+        ShowChild(objUpdateTransaction)
     End Sub
     ''' <summary>
     ''' Opens the member picker modally and copies its lngRegNo into the text box, but only when the

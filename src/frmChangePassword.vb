@@ -4,7 +4,6 @@
 Public Class frmChangePassword
 
     Private Sub frmChangePassword_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        MdiParent = MDIParent1
         lblUser.Text = Trim(G__CURRENT_UNAME) & " (" & Trim(G__CURRENT_UID) & ")"
     End Sub
 

@@ -78,7 +78,6 @@ Partial Class frmMenu
         Me.Controls.Add(Me.grpToday)
         Me.Controls.Add(Me.lblDate)
         Me.ControlBox = False
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmMenu"
         Me.Text = "Menu"
         Me.grpToday.ResumeLayout(False)

@@ -23,15 +23,13 @@ Public Class DbFixture
     ''' <summary>
     ''' Starts the program on this thread as a user does: the main window opens frmMenu, which
     ''' connects and asks for the log-in, answered here as ADMIN with password a. Forms opened
-    ''' afterwards are children of a visible main window, as in the program, which also drops
-    ''' Mono's stray messages to closed forms.
+    ''' afterwards are children of a visible main window, as in the program.
     ''' </summary>
     Public Shared Sub StartProgram()
         Dim Main As Form = BriraTo.My.MyProject.Forms.MDIParent1
         If Main.Visible Then Exit Sub
         Dim Answered As Boolean
         G__CONNECTION.Close()
-        AddHandler Application.ThreadException, AddressOf BriraTo.My.MyApplication.OnThreadException
         Using t As New Threading.Timer(Sub(s)
                                            Dim f As frmLogin = Application.OpenForms.OfType(Of frmLogin).FirstOrDefault(Function(x) x.Visible)
                                            If f Is Nothing Or Answered Then Exit Sub
