@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.Reflection
 Imports BriraTo
 
@@ -14,14 +13,7 @@ Public Class CirculationTests
     End Sub
 
     Private Shared Function Sql(ByVal s As String, ByVal ParamArray v() As Object) As Object
-        Using c As New OleDbConnection(ConString)
-            c.Open()
-            Dim cmd As New OleDbCommand(s, c)
-            For Each x In v
-                cmd.Parameters.Add(New OleDbParameter("@p", x))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
+        Return DbFixture.Sql(s, v)
     End Function
 
     Private Shared Sub Member(ByVal id As Long, Optional ByVal opBal As Double = 0)
@@ -55,7 +47,7 @@ Public Class CirculationTests
         Handler(f, "txtMemberId_LostFocus")
         f.txtForDays.Text = "14"
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            f.cmdSave.PerformClick()
+            Handler(f, "cmdSave_Click")
         End Using
         Assert.Equal("N", Sql("Select IsReturned From L_IssueReturnRegister Where AccessionNo=7001 And MemberID=7001"))
         Assert.Equal(0.0, TotalDueFine("T7A", 7001))
@@ -67,7 +59,7 @@ Public Class CirculationTests
         Assert.Equal("T7 Member 7001", g.txtMemberName.Text)
         Assert.Equal("48", g.txtFine.Text)
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            g.cmdSave.PerformClick()
+            Handler(g, "cmdSave_Click")
         End Using
         Assert.Equal(48.0, Sql("Select LateFine From L_IssueReturnRegister Where AccessionNo=7001 And IsReturned='Y'"))
         Assert.Equal(48.0, TotalDueFine("T7A", 7001))
@@ -83,7 +75,7 @@ Public Class CirculationTests
             f.cmbMemberType.Text = "T7A"
             f.txtMemberId.Text = "7002"
             Handler(f, "txtMemberId_LostFocus")
-            f.cmdSave.PerformClick()
+            Handler(f, "cmdSave_Click")
         End Using
         Assert.Equal(0L, CLng(Sql("Select Count(*) From L_IssueReturnRegister Where AccessionNo=7002")))
     End Sub
@@ -112,7 +104,7 @@ Public Class CirculationTests
         Ctl(i, "txtMemberId").Text = id
         Handler(i, "txtMemberId_LostFocus")
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            CType(Ctl(i, "cmdSave"), Button).PerformClick()
+            Handler(i, "cmdSave_Click")
         End Using
         Assert.Equal("N", Sql("Select IsReturned From " & regTable & " Where MemberType='T7A' And MemberID=?", id))
 
@@ -120,7 +112,7 @@ Public Class CirculationTests
         Dim r As Form = open()
         Assert.EndsWith("Return", Ctl(r, "lblTitle").Text)
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            CType(Ctl(r, "cmdSave"), Button).PerformClick()
+            Handler(r, "cmdSave_Click")
         End Using
         ' Loan days 14 (the type's MaxNoDays), so 6 days late at 1 a day.
         Assert.Equal(6.0, Sql("Select LateFine From " & regTable & " Where MemberType='T7A' And MemberID=? And IsReturned='Y'", id))
@@ -139,7 +131,7 @@ Public Class CirculationTests
         f.txtReceiptNo.Text = "T7-R1"
         f.txtFineAmount.Text = "12"
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            f.cmdSave.PerformClick()
+            Handler(f, "cmdSave_Click")
         End Using
         Assert.Equal(18.0, TotalDueFine("T7A", 7021))
 
@@ -148,17 +140,19 @@ Public Class CirculationTests
         Dim g As New frmFineSubmission With {.byteOperation = 1}
         g.Show()
         g.dtNvDate.Value = seq.AddSeconds(1)
+        g.ActiveControl = g.txtFineAmount
         Handler(g, "frmFineSubmission_KeyDown", New KeyEventArgs(Keys.PageUp))
         Assert.Equal("MODIFY", g.txtOperation.Text)
         g.txtFineAmount.Text = "10"
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            g.cmdSave.PerformClick()
+            Handler(g, "cmdSave_Click")
         End Using
         Assert.Equal(20.0, TotalDueFine("T7A", 7021))
 
         Dim h As New frmFineSubmission With {.byteOperation = 1}
         h.Show()
         h.dtNvDate.Value = seq.AddSeconds(1)
+        h.ActiveControl = h.txtFineAmount
         Handler(h, "frmFineSubmission_KeyDown", New KeyEventArgs(Keys.PageUp))
         Using box As New MsgBoxCatcher(DialogResult.Yes)
             Handler(h, "frmFineSubmission_KeyDown", New KeyEventArgs(Keys.D Or Keys.Control))
@@ -175,12 +169,12 @@ Public Class CirculationTests
         Handler(f, "txtMemberId_LostFocus")
         f.txtFineAmount.Text = "5"
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            f.cmdSave.PerformClick()
+            Handler(f, "cmdSave_Click")
             Member(7022)
             f.txtMemberId.Text = "7022"
             Handler(f, "txtMemberId_LostFocus")
             f.txtFineAmount.Text = ""
-            f.cmdSave.PerformClick()
+            Handler(f, "cmdSave_Click")
             Assert.Equal("Wrong Member ID. | Fine Amount Should Not Be Blank.", box.All)
         End Using
         Assert.Equal(0L, CLng(Sql("Select Count(*) From L_FineSubmission Where MemberID In (7022,7999)")))
@@ -199,8 +193,8 @@ Public Class CirculationTests
         f.dtReturnDate.Value = old.AddDays(1)
         f.dtFineSubmissionDate.Value = old.AddDays(1)
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            f.cmdUpdate.PerformClick()
-            f.cmdUpdate1.PerformClick()
+            Handler(f, "cmdUpdate_Click")
+            Handler(f, "cmdUpdate1_Click")
         End Using
         Assert.Equal(14.0, Sql("Select FineOpBal From L_Members Where MemberType='T7A' And MemberID=7031"))
         Assert.Equal(14.0, TotalDueFine("T7A", 7031))
