@@ -214,8 +214,9 @@ Public Class frmIssueReturn
         Dim dtIssDate As Date
         Dim lngMemberID As Long
         Dim intForDays As Integer
-        ' Display mode never reloads on leaving the box.
-        If byteOperation = 5 Then
+        ' Display mode never reloads on leaving the box, nor does a box locked by paging (Mono
+        ' raises this LostFocus only after PrintData has loaded the record).
+        If byteOperation = 5 Or Not txtAccessionNumber.Enabled Then
         Else
             Dim ConBook As New OleDb.OleDbConnection With {.ConnectionString = DatabaseLibrary.ConString}
             Dim ReaderBook As OleDb.OleDbDataReader
