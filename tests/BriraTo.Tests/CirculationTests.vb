@@ -50,6 +50,7 @@ Public Class CirculationTests
             Handler(f, "cmdSave_Click")
         End Using
         Assert.Equal("N", Sql("Select IsReturned From L_IssueReturnRegister Where AccessionNo=7001 And MemberID=7001"))
+        Assert.Equal(Sql("Select Count(*) From L_IssueReturnRegister Where IssuedByUser='ADMIN' And IssuedDate=?", Today).ToString(), BriraTo.My.MyProject.Forms.frmMenu.txtIssuedBooks.Text)
         Assert.Equal(0.0, TotalDueFine("T7A", 7001))
 
         ' Issued 34 days ago for 14 days: 20 days late = 5 x 5 + 8 x 2 + 7 x 1.
@@ -63,6 +64,33 @@ Public Class CirculationTests
         End Using
         Assert.Equal(48.0, Sql("Select LateFine From L_IssueReturnRegister Where AccessionNo=7001 And IsReturned='Y'"))
         Assert.Equal(48.0, TotalDueFine("T7A", 7001))
+    End Sub
+
+    <Fact>
+    Public Sub BookReturnReachedByPageUpIsModifiedThenDeleted()
+        Dim seq As New Date(2002, 2, 2, 10, 0, 0)
+        Sql("Insert Into L_AccessionRegister (AccessionNo,Author,Title) Values(7005,'T7 Author','T7-Paged')")
+        Member(7005)
+        Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned,ReturnedDate,LateFine,IssuedByUser,ReturnedToUser) Values(?,?,7005,'T7A',7005,14,'Y',?,13,'ADMIN','ADMIN')", seq, New Date(2002, 1, 1), New Date(2002, 1, 25))
+        Dim page As Func(Of frmIssueReturn) = Function()
+                                                   Dim f As New frmIssueReturn With {.byteOperation = 1}
+                                                   f.Show()
+                                                   f.dtNvDate.Value = seq.AddSeconds(1)
+                                                   f.ActiveControl = f.txtAccessionNumber
+                                                   Handler(f, "frmIssueReturn_KeyDown", New KeyEventArgs(Keys.PageUp))
+                                                   ' Mono raises the locked box's LostFocus after the record is loaded.
+                                                   Handler(f, "txtAccessionNumber_LostFocus")
+                                                   Return f
+                                               End Function
+        Dim g As frmIssueReturn = page()
+        Assert.Equal("MODIFY Book Return 10", g.txtOperation.Text & " " & g.lblTitle.Text & " " & g.txtLateDays.Text)
+        g.txtFine.Text = "9"
+        Using box As New MsgBoxCatcher(DialogResult.Yes)
+            Handler(g, "cmdSave_Click")
+            Assert.Equal(9.0, TotalDueFine("T7A", 7005))
+            Handler(page(), "frmIssueReturn_KeyDown", New KeyEventArgs(Keys.D Or Keys.Control))
+        End Using
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From L_IssueReturnRegister Where AccessionNo=7005")))
     End Sub
 
     <Fact>
