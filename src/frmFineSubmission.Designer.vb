@@ -290,7 +290,7 @@ Partial Class frmFineSubmission
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.ClientSize = New System.Drawing.Size(522, 335)
+        Me.ClientSize = New System.Drawing.Size(522, 352)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdSave)
