@@ -8,6 +8,7 @@ Imports BriraTo
 <Collection("db")>
 Public Class CirculationTests
     Public Sub New(ByVal fx As DbFixture)
+        DbFixture.StartProgram()
         Sql("Insert Into L_MemberType (MemberType,MaxNoBooks,MaxNoDays,IsFineCharged,Rupees1,TillDays1,IsChargePerDay1,Rupees2,TillDays2,IsChargePerDay2,Rupees3,IsChargePerDay3) " &
             "Select 'T7A',5,14,'Y',1,7,'Y',2,15,'Y',5,'Y' Where Not Exists (Select 1 From L_MemberType Where MemberType='T7A')")
     End Sub
