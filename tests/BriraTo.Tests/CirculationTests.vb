@@ -31,7 +31,7 @@ Public Class CirculationTests
 
     Private Shared Function BookForm(ByVal acc As Long) As frmIssueReturn
         Dim f As New frmIssueReturn With {.byteOperation = 1}
-        f.Show()
+        ShowChild(f)
         f.txtAccessionNumber.Text = acc
         Handler(f, "txtAccessionNumber_LostFocus")
         Return f
@@ -75,7 +75,7 @@ Public Class CirculationTests
         Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned,ReturnedDate,LateFine,IssuedByUser,ReturnedToUser) Values(?,?,7005,'T7A',7005,14,'Y',?,13,'ADMIN','ADMIN')", seq, New Date(2002, 1, 1), New Date(2002, 1, 25))
         Dim page As Func(Of frmIssueReturn) = Function()
                                                    Dim f As New frmIssueReturn With {.byteOperation = 1}
-                                                   f.Show()
+                                                   ShowChild(f)
                                                    f.dtNvDate.Value = seq.AddSeconds(1)
                                                    f.ActiveControl = f.txtAccessionNumber
                                                    Handler(f, "frmIssueReturn_KeyDown", New KeyEventArgs(Keys.PageUp))
@@ -121,7 +121,7 @@ Public Class CirculationTests
         Dim open As Func(Of Form) = Function()
                                         Dim f As Form = Activator.CreateInstance(GetType(frmMenu).Assembly.GetType("BriraTo." & formName))
                                         f.GetType().GetField("byteOperation").SetValue(f, CByte(1))
-                                        f.Show()
+                                        ShowChild(f)
                                         Ctl(f, "cmbPrintLang").Text = "English"
                                         Ctl(f, nameBox).Text = title
                                         Ctl(f, "cmbPublishDate").Text = Format(pub, "dd-MMM-yyyy")
@@ -152,7 +152,7 @@ Public Class CirculationTests
     Public Sub FineSubmissionIsRecordedModifiedAndDeleted()
         Member(7021, 30)
         Dim f As New frmFineSubmission With {.byteOperation = 1}
-        f.Show()
+        ShowChild(f)
         f.cmbMemberType.Text = "T7A"
         f.txtMemberId.Text = "7021"
         Handler(f, "txtMemberId_LostFocus")
@@ -167,7 +167,7 @@ Public Class CirculationTests
         ' PgUp from just after the receipt's TransSeqDt loads it for modify, Ctrl+D deletes it.
         Dim seq As Date = Sql("Select TransSeqDt From L_FineSubmission Where MemberID=7021")
         Dim g As New frmFineSubmission With {.byteOperation = 1}
-        g.Show()
+        ShowChild(g)
         g.dtNvDate.Value = seq.AddSeconds(1)
         g.ActiveControl = g.txtFineAmount
         Handler(g, "frmFineSubmission_KeyDown", New KeyEventArgs(Keys.PageUp))
@@ -179,7 +179,7 @@ Public Class CirculationTests
         Assert.Equal(20.0, TotalDueFine("T7A", 7021))
 
         Dim h As New frmFineSubmission With {.byteOperation = 1}
-        h.Show()
+        ShowChild(h)
         h.dtNvDate.Value = seq.AddSeconds(1)
         h.ActiveControl = h.txtFineAmount
         Handler(h, "frmFineSubmission_KeyDown", New KeyEventArgs(Keys.PageUp))
@@ -192,7 +192,7 @@ Public Class CirculationTests
     <Fact>
     Public Sub FineSubmissionRefusesAWrongMemberOrNoAmount()
         Dim f As New frmFineSubmission With {.byteOperation = 1}
-        f.Show()
+        ShowChild(f)
         f.cmbMemberType.Text = "T7A"
         f.txtMemberId.Text = "7999"
         Handler(f, "txtMemberId_LostFocus")
@@ -218,7 +218,7 @@ Public Class CirculationTests
         Sql("Insert Into L_FineSubmission (ReceiptDate,ReceiptNo,FineAmount,MemberType,MemberID,TransSeqDt) Values(?,'T7-R2',4,'T7A',7031,?)", old, old)
         Assert.Equal(14.0, TotalDueFine("T7A", 7031))
         Dim f As New frmUpdateTransaction
-        f.Show()
+        ShowChild(f)
         f.dtReturnDate.Value = old.AddDays(1)
         f.dtFineSubmissionDate.Value = old.AddDays(1)
         Using box As New MsgBoxCatcher(DialogResult.Yes)
