@@ -222,7 +222,7 @@ Public Class frmDueBooksOnMember
                 MyConnG.Open()
 
                 cmd1 = New OleDbCommand("Select  PublishDate,Title,SameCopyID,IssuedDate,ForDays From L_MagazineIssueReturn " & _
-                    "Where MemberType=? And MemberID=? " & strFixCond & strCond, MyConnG)
+                    "Where IsReturned<>'Y' And MemberType=? And MemberID=? " & strFixCond & strCond, MyConnG)
 
                 cmd1.Parameters.Add(New OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                 cmd1.Parameters.Add(New OleDbParameter("@MemberID", txtMemberId.Text))
@@ -304,7 +304,7 @@ Public Class frmDueBooksOnMember
                 MyConnG.Open()
 
                 cmd1 = New OleDbCommand("Select  PublishDate,Title,SameCopyID,IssuedDate,ForDays From L_JournalIssueReturn " & _
-                    "Where MemberType=? And MemberID=? " & strFixCond & strCond, MyConnG)
+                    "Where IsReturned<>'Y' And MemberType=? And MemberID=? " & strFixCond & strCond, MyConnG)
 
                 cmd1.Parameters.Add(New OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                 cmd1.Parameters.Add(New OleDbParameter("@MemberID", txtMemberId.Text))
@@ -383,7 +383,7 @@ Public Class frmDueBooksOnMember
                 MyConnG.Open()
 
                 cmd1 = New OleDbCommand("Select  PublishDate,NewspaperName,SameCopyID,IssuedDate,ForDays From L_NewspaperIssueReturn " & _
-                    "Where MemberType=? And MemberID=? " & strFixCond & strCond, MyConnG)
+                    "Where IsReturned<>'Y' And MemberType=? And MemberID=? " & strFixCond & strCond, MyConnG)
 
                 cmd1.Parameters.Add(New OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                 cmd1.Parameters.Add(New OleDbParameter("@MemberID", txtMemberId.Text))

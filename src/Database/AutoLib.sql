@@ -305,7 +305,8 @@ INSERT INTO P_EnvironmentSetup (U_ID, FieldDetail, FieldValue) VALUES
     ('**', 'PR_RP1_LM', '25'), ('**', 'PR_RP1_TM', '25'), ('**', 'PR_RP1_PL', '1100'),
     ('**', 'PR_RP2_LM', '25'), ('**', 'PR_RP2_TM', '25'), ('**', 'PR_RP2_PL', '1100'),
     ('**', 'PR_RP3_LM', '25'), ('**', 'PR_RP3_TM', '25'), ('**', 'PR_RP3_PL', '1100'),
-    ('**', 'PR_RP4_LM', '25'), ('**', 'PR_RP4_TM', '25'), ('**', 'PR_RP4_PL', '1100');
+    ('**', 'PR_RP4_LM', '25'), ('**', 'PR_RP4_TM', '25'), ('**', 'PR_RP4_PL', '1100'),
+    ('**', 'PR_RP5_LM', '25'), ('**', 'PR_RP5_TM', '25'), ('**', 'PR_RP5_PL', '1100');
 
 -- One row per service code the program checks, named after its menu item. New users get these
 -- rights (DefaultPermission '1' = allowed).
