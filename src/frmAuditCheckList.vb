@@ -96,6 +96,8 @@ Public Class frmAuditCheckList
     ''' carries on at the next unread copy.
     ''' </summary>
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
+        ' Mono draws text on a printer page in points whatever the page unit: points scaled to 1/100 inch.
+        If Not PD.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
         If IsReportHeader = True Then
             If Perm.Display <> "Y" Then
                 MsgBox("You are not authorised to show this report.", MsgBoxStyle.Information)
@@ -202,7 +204,7 @@ Public Class frmAuditCheckList
 
     Private Sub cmdSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetup.Click
         ' The taller form uncovers the page setting group below the buttons.
-        Me.Height = 445
+        Me.ClientSize = New Size(Me.ClientSize.Width, GroupBox1.Bottom + 8)
         cmdSetup.Enabled = False
         txtTopMargin.Text = GetEnvironment("PR_RP5_TM", "**")
         txtLeftMargin.Text = GetEnvironment("PR_RP5_LM", "**")
@@ -216,7 +218,7 @@ Public Class frmAuditCheckList
         If Trim(txtTopMargin.Text) <> "" Then SetEnvironment("PR_RP5_TM", Trim(txtTopMargin.Text), "**")
         If Trim(txtLeftMargin.Text) <> "" Then SetEnvironment("PR_RP5_LM", Trim(txtLeftMargin.Text), "**")
         If Trim(txtPageLength.Text) <> "" Then SetEnvironment("PR_RP5_PL", Trim(txtPageLength.Text), "**")
-        Me.Height = 255
+        Me.ClientSize = New Size(Me.ClientSize.Width, GroupBox1.Top - 4)
         cmdSetup.Enabled = True
     End Sub
 #End Region
