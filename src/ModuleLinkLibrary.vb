@@ -92,10 +92,12 @@ Module ModuleLinkLibrary
     End Sub
     Sub ShowAuditCheckList()
         Dim objAuditCheckList As Object = New frmAuditCheckList()
+        objAuditCheckList.MdiParent = MDIParent1
         objAuditCheckList.Show()
     End Sub
     Sub ShowIssuedBookList()
         Dim objIssuedBookList As Object = New frmIssuedBookList()
+        objIssuedBookList.MdiParent = MDIParent1
         objIssuedBookList.Show()
     End Sub
     Sub ShowFineSubmissionForm(ByVal Operation As Byte)
@@ -105,22 +107,27 @@ Module ModuleLinkLibrary
     End Sub
     Sub ShowFineDetailsofMember()
         Dim objFineDetailsofMember As Object = New frmFineDetailsofMember()
+        objFineDetailsofMember.MdiParent = MDIParent1
         objFineDetailsofMember.Show()
     End Sub
     Sub ShowDueBooksOnMember()
         Dim objDueBooksOnMember As Object = New frmDueBooksOnMember()
+        objDueBooksOnMember.MdiParent = MDIParent1
         objDueBooksOnMember.Show()
     End Sub
     Sub ShowFineListOfAllMember()
         Dim objFineListOfAllMembes As Object = New frmFineListOfAllMembers()
+        objFineListOfAllMembes.MdiParent = MDIParent1
         objFineListOfAllMembes.Show()
     End Sub
     Sub ShowLibraryCurrentStatus()
         Dim objLibraryCurrentStatus As Object = New frmLibraryCurrentStatus()
+        objLibraryCurrentStatus.MdiParent = MDIParent1
         objLibraryCurrentStatus.Show()
     End Sub
     Sub ShowCataloging()
         Dim objCatalogs As Object = New frmCataloging()
+        objCatalogs.MdiParent = MDIParent1
         objCatalogs.Show()
     End Sub
     Sub ShowMembersList()
