@@ -92,6 +92,7 @@ Module ModuleLinkLibrary
     End Sub
     Sub ShowAuditCheckList()
         Dim objAuditCheckList As Object = New frmAuditCheckList()
+        ' Set before Show: under Mono, setting it in Load remakes the window, and closing then fails.
         objAuditCheckList.MdiParent = MDIParent1
         objAuditCheckList.Show()
     End Sub
