@@ -255,6 +255,7 @@ Partial Class frmCataloging
         '
         'colStatus
         '
+        Me.colStatus.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.colStatus.HeaderText = "Status"
         Me.colStatus.Name = "colStatus"
         Me.colStatus.ReadOnly = True
