@@ -137,8 +137,6 @@ Public Class MDIParent1
     Private Sub MDIParent1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' frmMenu is opened as soon as the container loads. The exit and child-activation handlers
         ' below both depend on it.
-        ' Set before Show: under Mono, frmMenu_Load setting it remakes the window and loads again.
-        frmMenu.MdiParent = Me
         frmMenu.Show()
     End Sub
 
