@@ -23,15 +23,13 @@ Public Class DbFixture
     ''' <summary>
     ''' Starts the program on this thread as a user does: the main window opens frmMenu, which
     ''' connects and asks for the log-in, answered here as ADMIN with password a. Forms opened
-    ''' afterwards are children of a visible main window, as in the program, which also drops
-    ''' Mono's stray messages to closed forms.
+    ''' afterwards are children of a visible main window, as in the program.
     ''' </summary>
     Public Shared Sub StartProgram()
         Dim Main As Form = BriraTo.My.MyProject.Forms.MDIParent1
         If Main.Visible Then Exit Sub
         Dim Answered As Boolean
         G__CONNECTION.Close()
-        AddHandler Application.ThreadException, AddressOf BriraTo.My.MyApplication.OnThreadException
         Using t As New Threading.Timer(Sub(s)
                                            Dim f As frmLogin = Application.OpenForms.OfType(Of frmLogin).FirstOrDefault(Function(x) x.Visible)
                                            If f Is Nothing Or Answered Then Exit Sub
@@ -44,6 +42,27 @@ Public Class DbFixture
             Main.Show()
         End Using
         G__CUR_DATE = Today
+    End Sub
+
+    ''' <summary>
+    ''' Runs a test's body in a program of its own: on a new thread, whose default form
+    ''' instances are new, after StartProgram. Its failures fail the test.
+    ''' </summary>
+    Public Shared Sub InProgram(ByVal Body As Action)
+        Dim Failure As Exception = Nothing
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              StartProgram()
+                                              Body()
+                                          Catch ex As Exception
+                                              Failure = ex
+                                          End Try
+                                      End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        t.Join()
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
 
     ''' <summary>
