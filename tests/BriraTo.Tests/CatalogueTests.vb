@@ -37,9 +37,9 @@ Public Class CatalogueTests
         End Using
     End Function
 
-    ''' <summary>Shows the form and lets Mono finish making it an MDI child (which loads it again).</summary>
+    ''' <summary>Shows the form as the program does.</summary>
     Private Shared Sub Open(ByVal f As Form)
-        f.Show()
+        ShowChild(f)
         Application.DoEvents()
     End Sub
 
@@ -49,6 +49,7 @@ Public Class CatalogueTests
         Open(f)
         f.txtAccessionNumber.Text = AccNo
         Run(f, "txtAccessionNumber_LostFocus", f, EventArgs.Empty)
+        f.ActiveControl = f.cmbTitle
         Return f
     End Function
 
@@ -68,6 +69,7 @@ Public Class CatalogueTests
         CType(C(f, "dtPublishDate"), DateTimePicker).Value = PubDate
         C(f, "txtCopyID").Text = copy
         Run(f, "txtCopyID_LostFocus", f, EventArgs.Empty)
+        f.ActiveControl = C(f, "cmbPlace")
         Return f
     End Function
 
@@ -237,6 +239,7 @@ Public Class CatalogueTests
         Open(f)
         f.txtAccessionNumber.Text = "5030"
         Run(f, "txtAccessionNumber_LostFocus", f, EventArgs.Empty)
+        f.ActiveControl = f.txtNarration
         f.txtNarration.Text = "Torn"
         Save(f)
         Assert.Equal("Write-off", getBookStatus(5030))
@@ -256,6 +259,7 @@ Public Class CatalogueTests
         Open(f)
         f.txtAccessionNumber.Text = "5031"
         Run(f, "txtAccessionNumber_LostFocus", f, EventArgs.Empty)
+        f.ActiveControl = f.txtNarration
         f.txtNarration.Text = "Lost"
         Assert.Contains("can not write-off", Save(f))
         CloseForms()
