@@ -174,6 +174,8 @@ Public Class frmWriteoffBooks
                         cmd.Transaction = cr
                         cmd.ExecuteNonQuery()
                         cmd = Nothing
+                        ' With the row stored, the next save on this form must be an update.
+                        byteOperation = 2
                     ElseIf byteOperation = 2 Then
                         ' OleDb binds parameters by position, so Narration must be added before
                         ' AccessionNo to match the order of the ? marks.
