@@ -678,6 +678,7 @@ Public Class frmBooksEntry
                 dtBillDate.CustomFormat = " "
             Else
                 dtBillDate.Value = DR.GetDateTime(19)
+                dtBillDate.Checked = True
                 dtBillDate.CustomFormat = "dd-MMM-yyyy"
             End If
             txtClassNo.Text = Trim(DR.GetString(17))

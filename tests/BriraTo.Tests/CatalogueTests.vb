@@ -160,9 +160,12 @@ Public Class CatalogueTests
         Save(g)
         CloseForms()
         Assert.Equal("Second", DbFixture.Sql("Select Edition From L_AccessionRegister Where AccessionNo=5002"))
+        DbFixture.Sql("Update L_AccessionRegister Set BillDate=Null Where AccessionNo=5002")
         Dim h As frmBooksEntry = OpenBook(5002)
         CtrlKey(h, Keys.PageDown, Keys.None)
         Assert.Equal("5003", h.txtAccessionNumber.Text)
+        ' A bill date shows again after a book without one.
+        Assert.True(h.dtBillDate.Checked)
         Save(h, Keys.D)
         CloseForms()
         Assert.Equal(2, CInt(DbFixture.Sql("Select Count(*) From L_AccessionRegister Where Title=?", "T5-Book")))
