@@ -27,7 +27,7 @@ Public Class CatalogueTests
         Run(f, IIf(TypeOf f Is frmWriteoffBooks, "frmIssueReturn", f.Name) & "_KeyDown", f, New KeyEventArgs(modifier Or key))
     End Sub
 
-    ''' <summary>Saves through the Save button, answering Yes; returns the message texts.</summary>
+    ''' <summary>Ctrl+S (or Ctrl+D) through the form's key handler, answering Yes; returns the message texts.</summary>
     Private Shared Function Save(ByVal f As Form, Optional ByVal key As Keys = Keys.S) As String
         Application.DoEvents()
         Using box As New MsgBoxCatcher(DialogResult.Yes)
