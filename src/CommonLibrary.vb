@@ -172,6 +172,16 @@ Public Module CommonLibrary
     End Sub
 
     ''' <summary>
+    ''' Under Mono a printer page draws text in points but lines in hundredths of an inch; drawing
+    ''' the page in points, scaled to hundredths, puts both in one unit. The preview needs nothing.
+    ''' </summary>
+    Public Sub MatchPrinterUnits(ByVal Doc As PrintDocument, ByVal e As PrintPageEventArgs)
+        If Doc.PrintController.IsPreview Then Exit Sub
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+    End Sub
+
+    ''' <summary>
     ''' Writes a report line by line: each field is drawn, wrapped, in its own column box, and the
     ''' next field starts after width + gap. NewLine goes below the tallest field of the line.
     ''' </summary>

@@ -96,8 +96,7 @@ Public Class frmAuditCheckList
     ''' carries on at the next unread copy.
     ''' </summary>
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
-        ' Mono draws text on a printer page in points whatever the page unit: points scaled to 1/100 inch.
-        If Not PD.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+        MatchPrinterUnits(PD, e)
         If IsReportHeader = True Then
             If Perm.Display <> "Y" Then
                 MsgBox("You are not authorised to show this report.", MsgBoxStyle.Information)

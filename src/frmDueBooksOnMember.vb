@@ -59,8 +59,7 @@ Public Class frmDueBooksOnMember
     ''' the next unread row.
     ''' </summary>
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
-        ' Mono draws text on a printer page in points whatever the page unit: points scaled to 1/100 inch.
-        If Not PD.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+        MatchPrinterUnits(PD, e)
 
         ' The permission checks run on every sheet while RepSection is 1, not only on the first.
         ' If one fails, the job ends after this sheet because HasMorePages stays False. The state

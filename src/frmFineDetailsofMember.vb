@@ -148,8 +148,7 @@ Public Class frmFineDetailsofMember
     ''' where it stopped.
     ''' </summary>
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
-        ' Mono draws text on a printer page in points whatever the page unit: points scaled to 1/100 inch.
-        If Not PD.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+        MatchPrinterUnits(PD, e)
         If RepSection = 1 Then
             ' These checks run only when part 1 starts. Leaving here keeps HasMorePages False, so
             ' the job ends after this page, and all three permissions are needed to get any rows.

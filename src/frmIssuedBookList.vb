@@ -190,8 +190,7 @@ Public Class frmIssuedBookList
     ''' and the column heading are drawn on this call.
     ''' </summary>
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
-        ' Mono draws text on a printer page in points whatever the page unit: points scaled to 1/100 inch.
-        If Not PD.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+        MatchPrinterUnits(PD, e)
         ' All three permissions must be "Y" or nothing is drawn. On refusal the call leaves
         ' without setting HasMorePages, so the job ends with one blank page.
         If IsReportHeader = True Then

@@ -10,6 +10,7 @@ Public Class ReportTests
     Implements IDisposable
 
     Public Sub New(ByVal db As DbFixture)
+        DbFixture.StartProgram()
         G__CURRENT_UID = "ADMIN"
     End Sub
 
@@ -64,7 +65,7 @@ Public Class ReportTests
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title) Select g,'T9-Issued '||g From generate_series(9001,9040) g")
         DbFixture.Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays,IsReturned,IssuedByUser) Select Now(),'2026-12-01',g,'T9I',9001,14,Case When g=9040 Then 'Y' Else 'N' End,'T9U' From generate_series(9001,9040) g")
         Using f As New frmIssuedBookList
-            f.Show()
+            ShowChild(f)
             Click(f, f.cmdSetup)
             f.txtPageLength.Text = "500"
             Click(f, f.cmdSave)
@@ -89,7 +90,7 @@ Public Class ReportTests
         Dim y As New List(Of Single)
         For Each id As String In New String() {"9099", "9011", "9012"}
             Using f As New frmDueBooksOnMember, box As New MsgBoxCatcher
-                f.Show()
+                ShowChild(f)
                 EnterMember(f, f.cmbMemberType, f.txtMemberId, "T9D", id)
                 If id = "9099" Then
                     Click(f, f.cmdShow)
@@ -114,7 +115,7 @@ Public Class ReportTests
         DbFixture.Sql("Insert Into L_MagazineIssueReturn (TransSeqDt,IssuedDate,Title,PublishDate,MemberType,MemberID,ForDays,IsReturned,ReturnedDate,LateFine) Values(Now(),'2026-11-01','T9-Late','2026-10-01','T9F',9021,7,'Y','2026-11-11',6)")
         DbFixture.Sql("Insert Into L_FineSubmission (ReceiptDate,ReceiptNo,UserID,FineAmount,MemberType,MemberID,TransSeqDt) Values(Now(),'T9R','ADMIN',10,'T9F',9021,Now())")
         Using f As New frmFineDetailsofMember
-            f.Show()
+            ShowChild(f)
             EnterMember(f, f.cmbMemberType, f.txtMemberId, "T9F", "9021")
             Assert.Single(Pages(f, f.PD, f.cmdShow))
             Assert.Equal("38|10|33", String.Join("|", Field(f, "TotFine"), Field(f, "TotSubmitedFine"), Field(f, "TotDueFine")))
@@ -124,7 +125,7 @@ Public Class ReportTests
     <Fact>
     Public Sub FineListCountsEveryMemberWhoOwesAFine()
         Using f As New frmFineListOfAllMembers
-            f.Show()
+            ShowChild(f)
             f.rdbMemberName.Checked = True
             Pages(f, f.PD, f.cmdShow)
             Dim Members As Long = Field(f, "SrNo"), Total As Double = Field(f, "TotDueFine")
@@ -147,13 +148,13 @@ Public Class ReportTests
         G__CURRENT_UID = "ADMIN"
         Dim Before As String
         Using f As New frmLibraryCurrentStatus
-            f.Show()
+            ShowChild(f)
             Before = f.lblTotBooks.Text & "|" & f.lblTotIssuedBooks.Text & "|" & f.lblBalBooks.Text
         End Using
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title) Values(9071,'T9-Count'),(9072,'T9-Count')")
         DbFixture.Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays) Values(Now(),'2026-12-01',9071,'T9C',9071,14)")
         Using f As New frmLibraryCurrentStatus
-            f.Show()
+            ShowChild(f)
             Dim b() As String = Before.Split("|"c)
             Assert.Equal((b(0) + 2) & "|" & (b(1) + 1) & "|" & (b(2) + 1), f.lblTotBooks.Text & "|" & f.lblTotIssuedBooks.Text & "|" & f.lblBalBooks.Text)
         End Using
@@ -163,7 +164,7 @@ Public Class ReportTests
     Public Sub AuditListPrintsTheRangeOnItsSavedPageAndRefusesAWrongRangeOrAUserWithoutPrint()
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,BookPlace) Values(9081,'T9-Audit','Rack 9'),(9082,'T9-Audit','Rack 9'),(9083,'T9-Audit','Store')")
         Using f As New frmAuditCheckList, box As New MsgBoxCatcher
-            f.Show()
+            ShowChild(f)
             Click(f, f.cmdSetup)
             f.txtPageLength.Text = "300"
             Click(f, f.cmdSave)
@@ -180,7 +181,7 @@ Public Class ReportTests
         DbFixture.Sql("Insert Into P_ServiceAuthentication (ServiceNo,U_ID,Allowed,AddNew,Mod,Del,Disp,Prn,PrnDupt) Values(960,'T9P',1,'N','N','N','Y','N','N')")
         G__CURRENT_UID = "T9P"
         Using f As New frmAuditCheckList, box As New MsgBoxCatcher
-            f.Show()
+            ShowChild(f)
             f.txtFrom.Text = "9081" : f.txtTo.Text = "9083"
             Pages(f, f.PD, f.cmdShow)
             Assert.Equal("You are not authorised to print this report.", box.All)
@@ -193,7 +194,7 @@ Public Class ReportTests
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author,Subject,SearchKeys,ClassNo,BookNo,BookPlace) Values(9091,'T9-Catalogue Of Stars','Hale','Astronomy','sky','520','HAL','Rack 9'),(9092,'T9-Catalogue Of Seas','Ross','Geography','water','551','ROS','Rack 8')")
         DbFixture.Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays) Values(Now(),'2026-12-01',9092,'T9K',9092,14)")
         Using f As New frmCataloging, box As New MsgBoxCatcher
-            f.Show()
+            ShowChild(f)
             Click(f, f.cmdSearch)
             Assert.Equal("Enter a title, author, subject or search key to search for.", box.All)
             f.txtTitle.Text = "t9-catalogue" : f.txtSubject.Text = "ASTRO"

@@ -15,6 +15,11 @@ Public Class MsgBoxCatcher
 
     Public Sub New(Optional ByVal Answer As DialogResult = DialogResult.Yes)
         Me.Answer = Answer
+        ' Window messages still pending from a form just closed would end the next box at once.
+        Dim Until As Date = Now.AddMilliseconds(300)
+        While Now < Until
+            Application.DoEvents()
+        End While
         Tick = New Threading.Timer(AddressOf Look, Nothing, 30, 30)
     End Sub
 
