@@ -36,6 +36,8 @@ Module ModuleLinkLibrary
         objBooksEntry.byteOperation = Operation
         ' Zero when the caller passes no accession number.
         objBooksEntry.lngAccessionNo = AccessionNo
+        ' Set before Show, see ShowMembersList.
+        objBooksEntry.MdiParent = MDIParent1
         objBooksEntry.Show()
     End Sub
     Sub ShowMemberEntryForm(ByVal Operation As Byte, Optional ByVal strMemberType As String = "", Optional ByVal lngMemberID As Long = 0)
@@ -125,22 +127,29 @@ Module ModuleLinkLibrary
     End Sub
     Sub ShowMembersList()
         Dim objMembersList As Object = New frmMemberList()
+        ' Set before Show: under Mono, setting it first in Load runs Load a second time (nested),
+        ' which fills the lists twice. Load sets the same parent again, which changes nothing.
+        objMembersList.MdiParent = MDIParent1
         objMembersList.Show()
     End Sub
     Sub ShowBooksList()
         Dim objBooksList As Object = New frmBooksList()
+        objBooksList.MdiParent = MDIParent1
         objBooksList.Show()
     End Sub
     Sub ShowMagazinesList()
         Dim objMagazinesList As Object = New frmMagazineList()
+        objMagazinesList.MdiParent = MDIParent1
         objMagazinesList.Show()
     End Sub
     Sub ShowJournalList()
         Dim objJournalList As Object = New frmJournalList()
+        objJournalList.MdiParent = MDIParent1
         objJournalList.Show()
     End Sub
     Sub ShowNewspaperList()
         Dim objNewspaperList As Object = New frmNewspapersList()
+        objNewspaperList.MdiParent = MDIParent1
         objNewspaperList.Show()
     End Sub
     Sub PrintLibraryCard()

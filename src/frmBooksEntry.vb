@@ -74,6 +74,10 @@ Public Class frmBooksEntry
         ' each successful save.
         cmbPrintLang.Text = Trim(G__PRINT_LANG)
 
+        ' Today's date is the default before a record is loaded, so a loaded record keeps its own
+        ' dates.
+        dtPurchaseDate.Value = G__CUR_DATE
+        dtBillDate.Value = G__CUR_DATE
 
         If byteOperation = 1 Then    '**  New
             txtOperation.Text = "NEW"
@@ -87,9 +91,6 @@ Public Class frmBooksEntry
         con.Close()
 
         picCoverPage.Image = picCoverPage.ErrorImage
-
-        dtPurchaseDate.Value = G__CUR_DATE
-        dtBillDate.Value = G__CUR_DATE
 
         txtClassNo.Font = getDefaultFont(12)
         txtBookNo.Font = getDefaultFont(12)

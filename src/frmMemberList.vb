@@ -202,7 +202,7 @@ Public Class frmMemberList
                     ' contains the entered text passes. It takes the same single parameter as the
                     ' exact match.
                     strCond = strCond & " And CharIndex(?,Branch)>0 "
-                    Criteria = Criteria & " branch containing the word" & Trim(cmbBranch.Text)
+                    Criteria = Criteria & " branch containing the word " & Trim(cmbBranch.Text)
                 End If
             End If
 
