@@ -57,7 +57,7 @@ Public Class frmJournalList
         Cmd.CommandText = Cmd.CommandText & " Order By Title,PublishDate,SameCopyID"
         Dim dR As OleDbDataReader = Cmd.ExecuteReader
 
-        ExcelListHead(objExcel, "List of Journals", Criteria, New String() {"Title", "Publish Date", "Copy No", "Frequency", "Category", "Volume", "Place", "Status"}, New Integer() {30, 12, 8, 12, 15, 10, 15, 40})
+        ExcelListHead(objExcel, "List of Journals", Criteria, New String() {"Title", "Publish Date", "Copy No", "Frequency", "Category", "Volume", "Place", "Status"}, New Integer() {30, 13, 9, 12, 15, 10, 15, 40})
         intExcelCnt = 4
         While dR.Read
             ExcelListRow(objExcel, intExcelCnt, Trim(dR.GetString(0)), Format(dR.GetDateTime(1), "dd-MMM-yyyy"), dR.GetInt16(2), Trim(dR.GetString(3)), Trim(dR.GetString(4)), Trim(dR.GetString(5)), Trim(dR.GetString(6)), _

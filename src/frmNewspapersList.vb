@@ -57,7 +57,7 @@ Public Class frmNewspapersList
         Cmd.CommandText = Cmd.CommandText & " Order By NewspaperName,PublishDate,SameCopyID"
         Dim dR As OleDbDataReader = Cmd.ExecuteReader
 
-        ExcelListHead(objExcel, "List of Newspapers", Criteria, New String() {"Newspaper", "Publish Date", "Copy No", "Language", "Place", "Status"}, New Integer() {30, 12, 8, 15, 15, 40})
+        ExcelListHead(objExcel, "List of Newspapers", Criteria, New String() {"Newspaper", "Publish Date", "Copy No", "Language", "Place", "Status"}, New Integer() {30, 13, 9, 15, 15, 40})
         intExcelCnt = 4
         While dR.Read
             ExcelListRow(objExcel, intExcelCnt, Trim(dR.GetString(0)), Format(dR.GetDateTime(1), "dd-MMM-yyyy"), dR.GetInt16(2), Trim(dR.GetString(3)), Trim(dR.GetString(4)), _
