@@ -53,7 +53,14 @@ if [ "$exists" != 1 ]; then
     PGPASSWORD=autolib psql -X -q -v ON_ERROR_STOP=1 -h localhost -U autolib -d "$DB" -f "$SCHEMA"
 fi
 
-# Connection string for the program (Initial Catalog directly followed by ;Data Source=).
+# The OfficeSys stand-in (stubs/OfficeSys/officesys.sql), created once and shared.
+if [ "$(psql_admin -tAc "SELECT 1 FROM pg_database WHERE datname = 'officesys'")" != 1 ]; then
+    psql_admin -c "CREATE DATABASE officesys OWNER autolib"
+    PGPASSWORD=autolib psql -X -q -v ON_ERROR_STOP=1 -h localhost -U autolib -d officesys -f "$ROOT/stubs/OfficeSys/officesys.sql"
+fi
+
+# Connection strings for the program (Initial Catalog directly followed by ;Data Source=).
 mkdir -p "$OUTDIR"
 printf 'Provider=SQLOLEDB;Initial Catalog=%s;Data Source=localhost;User ID=autolib;Password=autolib\r\n' "$DBNAME" > "$OUTDIR/ConnectionString.Txt"
+printf 'Provider=SQLOLEDB;Initial Catalog=OfficeSys;Data Source=localhost;User ID=autolib;Password=autolib\r\n' > "$OUTDIR/ConnectionStringOfficeSys.Txt"
 echo "Database $DB ready; wrote $OUTDIR/ConnectionString.Txt"
