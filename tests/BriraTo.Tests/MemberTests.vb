@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.Reflection
 
 ''' <summary>
@@ -11,20 +10,17 @@ Public Class MemberTests
     Public Sub New(ByVal db As DbFixture)
     End Sub
 
-    Private Shared Function Sql(ByVal conStr As String, ByVal text As String, ByVal ParamArray args() As Object) As Object
-        Dim con As New OleDbConnection With {.ConnectionString = conStr}
-        con.Open()
-        Dim cmd As New OleDbCommand(text, con)
-        For Each a As Object In args
-            cmd.Parameters.Add(New OleDbParameter("@p", a))
-        Next
-        Sql = cmd.ExecuteScalar()
-        con.Close()
+    Private Shared Function Db(ByVal text As String, ByVal ParamArray args() As Object) As Object
+        Return DbFixture.Sql(text, args)
     End Function
 
-    Private Shared Function Db(ByVal text As String, ByVal ParamArray args() As Object) As Object
-        Return Sql(ConString, text, args)
-    End Function
+    ''' <summary>SQL on the OfficeSys stand-in.</summary>
+    Private Shared Sub OfficeSys(ByVal text As String)
+        Dim Keep As String = ConString
+        ConString = ConStringOfficeSys
+        DbFixture.Sql(text)
+        ConString = Keep
+    End Sub
 
     Private Shared Sub Run(ByVal f As Form, ByVal method As String, ByVal ParamArray args() As Object)
         f.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
@@ -131,6 +127,7 @@ Public Class MemberTests
         f.byteOperation = 1
         f.Show()
         f.cmbMemberType.Text = "T6M"
+        f.ActiveControl = f.txtMemberName
         Key(f, Keys.PageUp)
         Assert.Equal("Anil Rao", f.txtMemberName.Text)
         Key(f, Keys.PageUp)
@@ -166,13 +163,13 @@ Public Class MemberTests
         AddType("T6S")
         AddMember("T6S", 6001, "Old Name")
         Assert.True(SetConnectionStringForOfficeSys())
-        Sql(ConStringOfficeSys, "Delete From Student Where RegNo Between 6000 And 6999")
-        Sql(ConStringOfficeSys, "Insert Into Student (RegNo,StudentName,FatherName,Branch,City) Values(6001,'New Name','F One','Science','Agra'),(6002,'Second','F Two','Arts','Pune')")
+        OfficeSys("Delete From Student Where RegNo Between 6000 And 6999")
+        OfficeSys("Insert Into Student (RegNo,StudentName,FatherName,Branch,City) Values(6001,'New Name','F One','Science','Agra'),(6002,'Second','F Two','Arts','Pune')")
         Dim f As New frmUpdateStudentInfo
         f.Show()
         f.cmbMemberType.Text = "T6S"
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            f.cmdUpdate.PerformClick()
+            Run(f, "SaveData")
             Assert.Contains("Students Updated", box.All)
         End Using
         Assert.Equal("New Name", Db("Select MemberName From L_Members Where MemberType='T6S' And MemberID=6001"))
