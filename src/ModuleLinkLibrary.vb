@@ -43,15 +43,20 @@ Module ModuleLinkLibrary
         objMemberEntry.byteOperation = Operation
         objMemberEntry.strMemberType = strMemberType
         objMemberEntry.lngMemberID = lngMemberID
+        ' The parent is set before Show: set only in Load, Mono makes the window anew and the old
+        ' one brings the program down when the form closes.
+        objMemberEntry.MdiParent = MDIParent1
         objMemberEntry.Show()
     End Sub
     Sub ShowUpdateStudentInfoForm()
         Dim objUpdateStudentInfo As Object = New frmUpdateStudentInfo()
+        objUpdateStudentInfo.MdiParent = MDIParent1
         objUpdateStudentInfo.Show()
     End Sub
     Sub ShowMemberTypeForm(ByVal Operation As Byte)
         Dim objMemberType As Object = New frmMembersType()
         objMemberType.byteOperation = Operation
+        objMemberType.MdiParent = MDIParent1
         objMemberType.Show()
     End Sub
     Sub ShowIssueReturnForm(ByVal Operation As Byte, Optional ByVal AccessionNo As Long = 0)

@@ -41,7 +41,7 @@ Public Class frmMemberEntry
         com = Nothing
 
 
-        strMemberType = G__tmpMemberType
+        If strMemberType = "" Then strMemberType = G__tmpMemberType
 
 
         com = New OleDbCommand("Select Distinct Branch From L_Members", Con)
@@ -67,11 +67,11 @@ Public Class frmMemberEntry
 
         Con.Close()
 
-        ' For add mode the type comes from G__tmpMemberType. Because the type list is
-        ' DropDownList, it is only selected if that value is in the list.
+        ' For add mode the type is the one passed in, else G__tmpMemberType. Because the type list
+        ' is DropDownList, it is only selected if that value is in the list.
         If byteOperation = 1 Then
             'Form is for new members
-            cmbMemberType.Text = G__tmpMemberType
+            cmbMemberType.Text = strMemberType
 
         Else
             'Form is for Modification or Delete

@@ -122,11 +122,12 @@ Public Class MemberTests
         Run(p, "frmGetMemberIDList_KeyPress", p, New KeyPressEventArgs(Chr(13)))
         Assert.Equal(6000L, p.lngRegNo)
 
-        ' PageUp from the empty form shows the highest ID of the type, PageDown goes back up.
+        ' Reopened after a save on the same type (as SaveData does), PageUp from the empty form
+        ' shows the highest ID of the type.
         f = New frmMemberEntry
         f.byteOperation = 1
+        f.strMemberType = "T6M"
         f.Show()
-        f.cmbMemberType.Text = "T6M"
         f.ActiveControl = f.txtMemberName
         Key(f, Keys.PageUp)
         Assert.Equal("Anil Rao", f.txtMemberName.Text)
