@@ -176,6 +176,7 @@ Public Class MemberTests
         Assert.Equal("New Name", Db("Select MemberName From L_Members Where MemberType='T6S' And MemberID=6001"))
         Assert.Equal(5.0, Db("Select FineOpBal From L_Members Where MemberType='T6S' And MemberID=6001"))
         Assert.Equal("Pune", Db("Select City From L_Members Where MemberType='T6S' And MemberID=6002"))
+        OfficeSys("Delete From Student Where RegNo Between 6000 And 6999")
         CloseForms()
     End Sub
 End Class
