@@ -10,7 +10,7 @@ Public Class AdminTests
 
     Private Function SaveUser(ByVal Operation As Byte, ByVal UserID As String, ByVal UserName As String, ByVal Answer As DialogResult) As String
         Dim f As New frmUserCreation With {.ByteOperation = Operation}
-        f.Show()
+        ShowChild(f)
         f.txtUserID.Text = UserID
         f.GetType().GetMethod("txtUserID_LostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, EventArgs.Empty})
         f.txtRetypePassword.Select()

@@ -8,6 +8,7 @@ Imports System.Reflection
 Public Class MemberTests
 
     Public Sub New(ByVal db As DbFixture)
+        DbFixture.StartProgram()
     End Sub
 
     Private Shared Function Db(ByVal text As String, ByVal ParamArray args() As Object) As Object
@@ -56,7 +57,7 @@ Public Class MemberTests
         Db("Delete From L_MemberType Where MemberType='T6A'")
         Dim f As New frmMembersType
         f.byteOperation = 1
-        f.Show()
+        ShowChild(f)
         f.cmbMemberType.Text = "T6A"
         f.txtMaxNoBooks.Text = "3" : f.txtMaxNoDays.Text = "14"
         f.chkIsFineCharged.Checked = True
@@ -70,9 +71,10 @@ Public Class MemberTests
 
         f = New frmMembersType
         f.byteOperation = 1
-        f.Show()
+        ShowChild(f)
         f.cmbMemberType.Text = "T6A"
         Run(f, "cmbMemberType_LostFocus", f, EventArgs.Empty)
+        f.txtMaxNoBooks.Select() : Application.DoEvents()
         Assert.Equal("MODIFY", f.txtOperation.Text)
         Assert.Equal("15", f.txtTillDays2.Text)
         f.chkPerDay3.Checked = False
@@ -88,9 +90,10 @@ Public Class MemberTests
         For Each t As String In New String() {"T6B", "T6C"}
             Dim f As New frmMembersType
             f.byteOperation = 1
-            f.Show()
+            ShowChild(f)
             f.cmbMemberType.Text = t
             Run(f, "cmbMemberType_LostFocus", f, EventArgs.Empty)
+            f.txtMaxNoBooks.Select() : Application.DoEvents()
             Dim texts As String = Key(f, Keys.Control Or Keys.D)
             Assert.Equal(t = "T6B", texts.Contains("Deletion Ristricted"))
         Next
@@ -105,7 +108,7 @@ Public Class MemberTests
         AddMember("T6M", 6000, "Zara Khan")
         Dim f As New frmMemberEntry
         f.byteOperation = 1
-        f.Show()
+        ShowChild(f)
         f.cmbMemberType.Text = "T6M"
         f.chkAuto.Checked = True
         Assert.Equal("6001", f.txtMemberId.Text)
@@ -127,7 +130,7 @@ Public Class MemberTests
         f = New frmMemberEntry
         f.byteOperation = 1
         f.strMemberType = "T6M"
-        f.Show()
+        ShowChild(f)
         f.ActiveControl = f.txtMemberName
         Key(f, Keys.PageUp)
         Assert.Equal("Anil Rao", f.txtMemberName.Text)
@@ -148,7 +151,7 @@ Public Class MemberTests
         For Each id As Long In New Long() {6000, 6001}
             Dim f As New frmMemberEntry
             f.byteOperation = 1
-            f.Show()
+            ShowChild(f)
             f.cmbMemberType.Text = "T6L"
             f.txtMemberId.Text = id
             Run(f, "txtMemberId_LostFocus", f, EventArgs.Empty)
@@ -167,7 +170,7 @@ Public Class MemberTests
         OfficeSys("Delete From Student Where RegNo Between 6000 And 6999")
         OfficeSys("Insert Into Student (RegNo,StudentName,FatherName,Branch,City) Values(6001,'New Name','F One','Science','Agra'),(6002,'Second','F Two','Arts','Pune')")
         Dim f As New frmUpdateStudentInfo
-        f.Show()
+        ShowChild(f)
         f.cmbMemberType.Text = "T6S"
         Using box As New MsgBoxCatcher(DialogResult.Yes)
             Run(f, "SaveData")
