@@ -101,4 +101,28 @@ Public Class StartTests
             Assert.Equal("Wrong Password. The terminal stays locked.", box.All)
         End Using
     End Sub
+    <Fact>
+    Public Sub DeveloperPanelOpensFromAboutAndRunsSqlAndDataUpdater()
+        DbFixture.InProgram(AddressOf DeveloperPanel)
+    End Sub
+
+    Private Sub DeveloperPanel()
+        Dim About As New frmAboutProduct
+        About.Show()
+        Assert.Equal("AutoLib", About.lblProduct.Text)
+        About.GetType().GetMethod("lblProduct_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(About, New Object() {About.lblProduct, EventArgs.Empty})
+        Dim f As frmDeveloperPanel = Application.OpenForms.OfType(Of frmDeveloperPanel).Single()
+        IO.File.WriteAllText(IO.Path.Combine(BriraTo.My.MyProject.Application.Info.DirectoryPath, "DataUpdater.int"), """Insert Into P_User (U_ID,U_Name,Password) Values('U4DU','Updater','x')""" & vbCrLf & """Update P_User Set Active='N' Where U_ID='U4DU'""" & vbCrLf & "End" & vbCrLf)
+        Using box As New MsgBoxCatcher
+            f.txtCommand.Text = "Insert Into P_User (U_ID,U_Name,Password) Values('U4DEV','Dev','x')"
+            f.txtPassword.Text = "wrong"
+            f.cmdExecute.PerformClick()
+            f.txtPassword.Text = Trim(Str(Today.Year + Today.Month + Today.Day))
+            f.cmdExecute.PerformClick()
+            f.cmdDataUpdater.PerformClick()
+            Assert.Equal("You are not authenticated. | Data Changed. | Database Updation Is Successful.", box.All)
+        End Using
+        Assert.Equal("Dev", GetUserNameToCode("U4DEV"))
+        Assert.True(IsAnyRecord("P_User", "U_ID='U4DU' And Active='N'"))
+    End Sub
 End Class
