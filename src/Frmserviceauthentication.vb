@@ -48,7 +48,8 @@ Public Class frmServiceAuthentication
         i = 0
         Grid.RowCount = 0
         Grid.Columns(0).Width = 60 ' For Check Box
-        Grid.Columns(1).Width = 0 'ServiceNo
+        ' ServiceNo is hidden; a width under MinimumWidth throws under Mono.
+        Grid.Columns(1).Width = Grid.Columns(1).MinimumWidth 'ServiceNo
         Grid.Columns(2).Width = 300 'Registration No
         While oRs.Read
             Grid.Rows.Insert(i)

@@ -84,4 +84,79 @@ Public Class AdminTests
             Master.Close()
         End Try
     End Sub
+    <Fact>
+    Public Sub RightsAreGivenPerServiceAndRestoredToTheDefaults()
+        DbFixture.InProgram(AddressOf ServiceAuthentication)
+    End Sub
+
+    Private Sub ServiceAuthentication()
+        DbFixture.Sql("Insert Into P_User (U_ID,U_Name,Password,Active) Values('U11R','Rights','x','Y')")
+        Dim f As New frmServiceAuthentication
+        ShowChild(f)
+        f.cmbUser.Text = "U11R"
+        Dim Row As Integer = Enumerable.Range(0, f.Grid.RowCount).First(Function(i) CInt(f.Grid.Item(1, i).Value) = 600)
+        f.Grid.Item(0, Row).Value = True
+        f.cmbSet.PerformClick()
+        Assert.True(CheckAuthentication(600, "U11R"))
+        f.Grid.Item(0, Row).Value = False
+        f.GetType().GetMethod("Grid_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.Grid, New DataGridViewCellEventArgs(0, Row)})
+        f.cmbSet.PerformClick()
+        Assert.False(CheckAuthentication(600, "U11R"), "600 taken away")
+        f.cmdDefault.PerformClick()
+        f.cmbSet.PerformClick()
+        Assert.True(CheckAuthentication(600, "U11R"))
+        Assert.False(CheckAuthentication(500, "U11R"), "500 default")
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EnvironmentSettingsTakeEffectAtOnceAndAtTheNextLogIn()
+        DbFixture.InProgram(AddressOf Environment)
+    End Sub
+
+    Private Sub Environment()
+        Dim f As New frmSetup
+        f.Show()
+        f.chkShowPrintPreview.Checked = True : f.chkShowCoverPage.Checked = False
+        f.txtFontFace.Text = "DejaVu Sans"
+        f.cmdGeneralSetup.PerformClick()
+        f.rdbCurDateAutomatic.Checked = True
+        f.cmdCurDateSetup.PerformClick()
+        f.txtSessionDesc.Text = "2026-27"
+        f.cmdSessionSetup.PerformClick()
+        f.Close()
+        Assert.Equal("Y|N|Automatic", G__SHOWPRINTPREVIEW & "|" & G__SHOWCOVERPAGE & "|" & G__CUR_DATE_POLICY)
+        Assert.Equal("DejaVu Sans", getDefaultFontFace())
+        G__SHOWPRINTPREVIEW = "" : G__CUR_DATE_POLICY = ""
+        BriraTo.My.MyProject.Forms.frmMenu.LoadSessionEnvironment()
+        Assert.Equal("Y|Automatic|2026-27", G__SHOWPRINTPREVIEW & "|" & G__CUR_DATE_POLICY & "|" & GetEnvironment("SessionDesc"))
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionStringIsTestedBeforeItIsSaved()
+        DbFixture.InProgram(AddressOf Connection)
+    End Sub
+
+    Private Sub Connection()
+        Dim Good As String = ConString
+        Dim Typed As String = ""
+        Using t As New Threading.Timer(Sub(s)
+                                           Dim d As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Name = "DataLinkDialog" AndAlso x.Visible)
+                                           If d Is Nothing Then Exit Sub
+                                           d.BeginInvoke(New MethodInvoker(Sub()
+                                                                               d.Controls.Find("txtConnectionString", True)(0).Text = Typed
+                                                                               d.DialogResult = DialogResult.OK
+                                                                           End Sub))
+                                       End Sub, Nothing, 50, 50)
+            Using box As New MsgBoxCatcher
+                Typed = Replace(Good, "Password=autolib", "Password=wrong")
+                Assert.False(ReSetConnectionString())
+                Assert.Equal(Good, ConString)
+                Typed = Good
+                Assert.True(ReSetConnectionString())
+                Assert.Equal("Connection Error... | Connection Successful.", box.All)
+            End Using
+        End Using
+        Assert.Equal(Good, Trim(IO.File.ReadAllLines(IO.Path.Combine(BriraTo.My.MyProject.Application.Info.DirectoryPath, "ConnectionString.Txt"))(0)))
+    End Sub
 End Class
