@@ -307,6 +307,11 @@ INSERT INTO P_EnvironmentSetup (U_ID, FieldDetail, FieldValue) VALUES
     ('**', 'PR_RP3_LM', '25'), ('**', 'PR_RP3_TM', '25'), ('**', 'PR_RP3_PL', '1100'),
     ('**', 'PR_RP4_LM', '25'), ('**', 'PR_RP4_TM', '25'), ('**', 'PR_RP4_PL', '1100');
 
+-- Spine label layout (frmSignPrint), in hundredths of an inch.
+INSERT INTO P_PrintSetupEnvironment (SetupFor, FieldDetail, FieldValue) VALUES
+    ('SpineLabel', 'LeftMargin', '25'), ('SpineLabel', 'TopMargin', '25'),
+    ('SpineLabel', 'LabelWidth', '100'), ('SpineLabel', 'LabelHeight', '125');
+
 -- One row per service code the program checks, named after its menu item. New users get these
 -- rights (DefaultPermission '1' = allowed).
 INSERT INTO P_Services (ServiceNo, ServiceName, DefaultPermission, AddNew, Mod, Del, Disp, Prn, PrnDupt) VALUES
