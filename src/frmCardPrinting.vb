@@ -22,6 +22,8 @@ Public Class frmCardPrinting
         Me.MdiParent = MDIParent1
         Dim cmd As New OleDbCommand("Select MemberType From L_MemberType", Con)
         Dim dtRd As OleDbDataReader = cmd.ExecuteReader
+        ' Mono raises Load again inside the MdiParent assignment above, so the list is filled afresh.
+        cmbMemberType.Items.Clear()
         While dtRd.Read
             cmbMemberType.Items.Add(Trim(dtRd.GetString(0)))
         End While

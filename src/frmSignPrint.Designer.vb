@@ -287,7 +287,7 @@ Partial Class frmSignPrint
         '
         Me.PP.AutoScrollMargin = New System.Drawing.Size(0, 0)
         Me.PP.AutoScrollMinSize = New System.Drawing.Size(0, 0)
-        Me.PP.ClientSize = New System.Drawing.Size(400, 300)
+        Me.PP.ClientSize = New System.Drawing.Size(800, 600)
         Me.PP.Enabled = True
         Me.PP.Name = "PrintPreviewDialog1"
         Me.PP.Visible = False

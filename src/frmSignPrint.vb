@@ -78,7 +78,7 @@ Public Class frmSignPrint
 
     Private Sub cmdSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetup.Click
         ' The taller form uncovers the label setting group below the buttons.
-        Me.Height = 380
+        Me.Height = 390
         cmdSetup.Enabled = False
         txtLeftMargin.Text = GetPrintSetupEnvironment("LeftMargin", SetupFor)
         txtTopMargin.Text = GetPrintSetupEnvironment("TopMargin", SetupFor)
