@@ -119,6 +119,10 @@ Public Class frmAdmitCardPrinting
     End Sub
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
+        ' Mono's printer page takes text positions in points but shapes in hundredths of an inch;
+        ' in points scaled to hundredths of an inch both agree, on paper and in the preview alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72, 0.72)
         Dim MyFont As New Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
         Dim CenterAline As New StringFormat
         CenterAline.Alignment = StringAlignment.Center
@@ -130,7 +134,7 @@ Public Class frmAdmitCardPrinting
                 If NextLabel >= AccNos.Count Then Exit For
                 X = e.MarginBounds.Left + Col * LabelWidth
                 DrawCode39(e.Graphics, CStr(AccNos(NextLabel)), X + LabelWidth / 2, Y + 10)
-                e.Graphics.DrawString(CStr(AccNos(NextLabel)), MyFont, Brushes.Black, New RectangleF(X, Y + BarHeight + 14, LabelWidth, MyFont.GetHeight(e.Graphics)), CenterAline)
+                e.Graphics.DrawString(CStr(AccNos(NextLabel)), MyFont, Brushes.Black, New RectangleF(X, Y + BarHeight + 14, LabelWidth, 25), CenterAline)
                 NextLabel = NextLabel + 1
             Next
             Y = Y + LabelHeight

@@ -133,6 +133,10 @@ Public Class frmCardPrinting
     End Sub
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
+        ' Mono's printer page takes text positions in points but shapes in hundredths of an inch;
+        ' in points scaled to hundredths of an inch both agree, on paper and in the preview alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72, 0.72)
         Dim MyFont As New Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
         Dim BoldFont As New Font("Verdana", 14, FontStyle.Bold, GraphicsUnit.Pixel)
         Dim CenterAline As New StringFormat

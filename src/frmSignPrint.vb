@@ -120,6 +120,10 @@ Public Class frmSignPrint
     End Sub
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
+        ' Mono's printer page takes text positions in points but shapes in hundredths of an inch;
+        ' in points scaled to hundredths of an inch both agree, on paper and in the preview alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72, 0.72)
         Dim CenterAline As New StringFormat
         CenterAline.Alignment = StringAlignment.Center
         Dim Columns As Integer = Math.Max(1, e.MarginBounds.Width \ LabelWidth)
