@@ -113,16 +113,23 @@ Public Class frmAdmitCardPrinting
         Next
     End Sub
 
+    ''' <summary>
+    ''' Draws Text as filled outlines: Mono places printed text by another scale than lines and
+    ''' boxes, while outlines follow the page as the shapes do, on paper and in the preview.
+    ''' </summary>
+    Private Sub DrawText(ByVal g As Graphics, ByVal Text As String, ByVal Fnt As Font, ByVal Rect As RectangleF, ByVal Format As StringFormat)
+        Using Path As New System.Drawing.Drawing2D.GraphicsPath
+            Path.AddString(Text, Fnt.FontFamily, Fnt.Style, Fnt.Size, Rect, Format)
+            g.FillPath(Brushes.Black, Path)
+        End Using
+    End Sub
+
     Private Sub PD_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PD.BeginPrint
         ' The preview renders the document once for the screen and again when printed from there.
         NextLabel = 0
     End Sub
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
-        ' Mono's printer page takes text positions in points but shapes in hundredths of an inch;
-        ' in points scaled to hundredths of an inch both agree, on paper and in the preview alike.
-        e.Graphics.PageUnit = GraphicsUnit.Point
-        e.Graphics.ScaleTransform(0.72, 0.72)
         Dim MyFont As New Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
         Dim CenterAline As New StringFormat
         CenterAline.Alignment = StringAlignment.Center
@@ -134,7 +141,7 @@ Public Class frmAdmitCardPrinting
                 If NextLabel >= AccNos.Count Then Exit For
                 X = e.MarginBounds.Left + Col * LabelWidth
                 DrawCode39(e.Graphics, CStr(AccNos(NextLabel)), X + LabelWidth / 2, Y + 10)
-                e.Graphics.DrawString(CStr(AccNos(NextLabel)), MyFont, Brushes.Black, New RectangleF(X, Y + BarHeight + 14, LabelWidth, 25), CenterAline)
+                DrawText(e.Graphics, CStr(AccNos(NextLabel)), MyFont, New RectangleF(X, Y + BarHeight + 14, LabelWidth, 25), CenterAline)
                 NextLabel = NextLabel + 1
             Next
             Y = Y + LabelHeight
