@@ -4,11 +4,12 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Bar code labels, spine labels and library cards, printed through the forms' own Print buttons
-''' onto bitmaps (one pixel per hundredth of an inch).
+''' onto bitmaps (one pixel per hundredth of an inch), in the started program.
 ''' </summary>
 <Collection("db")>
 Public Class PrintingTests
     Public Sub New(ByVal db As DbFixture)
+        DbFixture.StartProgram()
         G__CURRENT_UID = "ADMIN"
         G__SHOWPRINTPREVIEW = "N"
     End Sub
@@ -42,11 +43,6 @@ Public Class PrintingTests
         Return s
     End Function
 
-    ''' <summary>Runs a button's Click handler: the forms sit in the hidden MDI parent here.</summary>
-    Private Shared Sub Click(ByVal f As Form, ByVal Handler As String)
-        f.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub BarCodeLabelsCarryTheCode39OfEachNumber()
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title) Values(10101,'T10-A'),(10102,'T10-B')")
@@ -55,7 +51,7 @@ Public Class PrintingTests
         f.Show()
         f.txtFromAccNo.Text = "10101" : f.txtToAccNo.Text = "10102"
         f.PD.PrintController = p
-        Click(f, "cmdPrint_Click")
+        f.cmdPrint.PerformClick()
         f.Close()
 
         ' Code 39: nine elements a character, "1" wide; * starts and stops, a narrow gap between.
@@ -74,9 +70,8 @@ Public Class PrintingTests
                 f.Show()
                 f.PD.PrintController = p
                 f.txtFromAccNo.Text = t(0) : f.txtToAccNo.Text = t(1)
-                Click(f, "cmdPrint_Click")
+                f.cmdPrint.PerformClick()
                 f.Dispose()
-                For i As Integer = 1 To 10 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
             Next
             Assert.Equal("Wrong range of accession numbers. | No book in this range of accession numbers.", box.All)
         End Using
@@ -91,15 +86,15 @@ Public Class PrintingTests
         Dim p As New BitmapPrinter
         Dim f As New frmSignPrint
         f.Show()
-        Click(f, "cmdSetup_Click")
+        f.cmdSetup.PerformClick()
         f.txtLeftMargin.Text = "40" : f.txtTopMargin.Text = "30" : f.txtLabelWidth.Text = "20" : f.txtLabelHeight.Text = "200"
-        Click(f, "cmdSave_Click")
+        f.cmdSave.PerformClick()
         Assert.Equal("50", GetPrintSetupEnvironment("LabelWidth", "SpineLabel"))
         Assert.Equal("I-I", f.GetType().GetMethod("LangText", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {"1.1", "T10R"}))
 
         f.txtFromAccNo.Text = "10111" : f.txtToAccNo.Text = "10113"
         f.PD.PrintController = p
-        Click(f, "cmdPrint_Click")
+        f.cmdPrint.PerformClick()
         f.Close()
         ' Three labels of 50 x 200 side by side from (40, 30): their edges, and nothing beyond.
         Assert.Equal(1, p.Pages.Count)
@@ -125,7 +120,7 @@ Public Class PrintingTests
         f.cmbMemberType.Text = "T10T"
         f.txtFromID.Text = "10121" : f.txtToID.Text = "10123"
         f.PD.PrintController = p
-        Click(f, "cmdPrint_Click")
+        f.cmdPrint.PerformClick()
         f.Close()
 
         ' Two cards (the third ID is of another type): a red photo on the first only, text on both.
