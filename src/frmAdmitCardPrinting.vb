@@ -113,23 +113,13 @@ Public Class frmAdmitCardPrinting
         Next
     End Sub
 
-    ''' <summary>
-    ''' Draws Text as filled outlines: Mono places printed text by another scale than lines and
-    ''' boxes, while outlines follow the page as the shapes do, on paper and in the preview.
-    ''' </summary>
-    Private Sub DrawText(ByVal g As Graphics, ByVal Text As String, ByVal Fnt As Font, ByVal Rect As RectangleF, ByVal Format As StringFormat)
-        Using Path As New System.Drawing.Drawing2D.GraphicsPath
-            Path.AddString(Text, Fnt.FontFamily, Fnt.Style, Fnt.Size, Rect, Format)
-            g.FillPath(Brushes.Black, Path)
-        End Using
-    End Sub
-
     Private Sub PD_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PD.BeginPrint
         ' The preview renders the document once for the screen and again when printed from there.
         NextLabel = 0
     End Sub
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
+        MatchPrinterUnits(PD, e)
         Dim MyFont As New Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
         Dim CenterAline As New StringFormat
         CenterAline.Alignment = StringAlignment.Center
@@ -141,7 +131,7 @@ Public Class frmAdmitCardPrinting
                 If NextLabel >= AccNos.Count Then Exit For
                 X = e.MarginBounds.Left + Col * LabelWidth
                 DrawCode39(e.Graphics, CStr(AccNos(NextLabel)), X + LabelWidth / 2, Y + 10)
-                DrawText(e.Graphics, CStr(AccNos(NextLabel)), MyFont, New RectangleF(X, Y + BarHeight + 14, LabelWidth, 25), CenterAline)
+                e.Graphics.DrawString(CStr(AccNos(NextLabel)), MyFont, Brushes.Black, New RectangleF(X, Y + BarHeight + 14, LabelWidth, 25), CenterAline)
                 NextLabel = NextLabel + 1
             Next
             Y = Y + LabelHeight

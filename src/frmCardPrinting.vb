@@ -127,23 +127,13 @@ Public Class frmCardPrinting
         Con.Close()
     End Function
 
-    ''' <summary>
-    ''' Draws Text as filled outlines: Mono places printed text by another scale than lines and
-    ''' boxes, while outlines follow the page as the shapes do, on paper and in the preview.
-    ''' </summary>
-    Private Sub DrawText(ByVal g As Graphics, ByVal Text As String, ByVal Fnt As Font, ByVal Rect As RectangleF, ByVal Format As StringFormat)
-        Using Path As New System.Drawing.Drawing2D.GraphicsPath
-            Path.AddString(Text, Fnt.FontFamily, Fnt.Style, Fnt.Size, Rect, Format)
-            g.FillPath(Brushes.Black, Path)
-        End Using
-    End Sub
-
     Private Sub PD_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PD.BeginPrint
         ' The preview renders the document once for the screen and again when printed from there.
         NextCard = 0
     End Sub
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
+        MatchPrinterUnits(PD, e)
         Dim MyFont As New Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
         Dim BoldFont As New Font("Verdana", 14, FontStyle.Bold, GraphicsUnit.Pixel)
         Dim CenterAline As New StringFormat, LeftAline As New StringFormat
@@ -158,8 +148,8 @@ Public Class frmCardPrinting
                 Member = Members(NextCard)
                 X = e.MarginBounds.Left + Col * (CardWidth + CardGap)
                 e.Graphics.DrawRectangle(Pens.Black, X, Y, CardWidth, CardHeight)
-                DrawText(e.Graphics, Trim(G__COMPANYNAME), MyFont, New RectangleF(X, Y + 5, CardWidth, 16), CenterAline)
-                DrawText(e.Graphics, "LIBRARY CARD", BoldFont, New RectangleF(X, Y + 22, CardWidth, 18), CenterAline)
+                e.Graphics.DrawString(Trim(G__COMPANYNAME), MyFont, Brushes.Black, New RectangleF(X, Y + 5, CardWidth, 16), CenterAline)
+                e.Graphics.DrawString("LIBRARY CARD", BoldFont, Brushes.Black, New RectangleF(X, Y + 22, CardWidth, 18), CenterAline)
                 e.Graphics.DrawLine(Pens.Black, X, Y + 44, X + CardWidth, Y + 44)
 
                 ' The photo keeps its shape inside an 85 x 105 box.
@@ -172,8 +162,8 @@ Public Class frmCardPrinting
 
                 LineY = Y + 58
                 For Each Field As String() In New String()() {New String() {"Name", Member(1)}, New String() {"Type/ID", Trim(cmbMemberType.Text) & " / " & Member(0)}, New String() {"Father", Member(2)}, New String() {"Branch", Member(3)}}
-                    DrawText(e.Graphics, Field(0), MyFont, New RectangleF(X + 105, LineY, 60, 16), LeftAline)
-                    DrawText(e.Graphics, ": " & Field(1), MyFont, New RectangleF(X + 165, LineY, CardWidth - 170, 26), LeftAline)
+                    e.Graphics.DrawString(Field(0), MyFont, Brushes.Black, New RectangleF(X + 105, LineY, 60, 16), LeftAline)
+                    e.Graphics.DrawString(": " & Field(1), MyFont, Brushes.Black, New RectangleF(X + 165, LineY, CardWidth - 170, 26), LeftAline)
                     LineY = LineY + 26
                 Next
                 NextCard = NextCard + 1

@@ -114,23 +114,13 @@ Public Class frmSignPrint
         Return s
     End Function
 
-    ''' <summary>
-    ''' Draws Text as filled outlines: Mono places printed text by another scale than lines and
-    ''' boxes, while outlines follow the page as the shapes do, on paper and in the preview.
-    ''' </summary>
-    Private Sub DrawText(ByVal g As Graphics, ByVal Text As String, ByVal Fnt As Font, ByVal Rect As RectangleF, ByVal Format As StringFormat)
-        Using Path As New System.Drawing.Drawing2D.GraphicsPath
-            Path.AddString(Text, Fnt.FontFamily, Fnt.Style, Fnt.Size, Rect, Format)
-            g.FillPath(Brushes.Black, Path)
-        End Using
-    End Sub
-
     Private Sub PD_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PD.BeginPrint
         ' The preview renders the document once for the screen and again when printed from there.
         NextLabel = 0
     End Sub
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
+        MatchPrinterUnits(PD, e)
         Dim CenterAline As New StringFormat
         CenterAline.Alignment = StringAlignment.Center
         Dim Columns As Integer = Math.Max(1, e.MarginBounds.Width \ LabelWidth)
@@ -148,7 +138,7 @@ Public Class frmSignPrint
                 e.Graphics.DrawRectangle(Pens.Black, X, Y, LabelWidth, LabelHeight)
                 LineY = Y + 8
                 For Each Line As String In New String() {getClassNo(AccNo), getBookNo(AccNo), CStr(AccNo)}
-                    DrawText(e.Graphics, LangText(Line, Lang), Fnt, New RectangleF(X, LineY, LabelWidth, Fnt.GetHeight(e.Graphics)), CenterAline)
+                    e.Graphics.DrawString(LangText(Line, Lang), Fnt, Brushes.Black, New RectangleF(X, LineY, LabelWidth, Fnt.GetHeight(e.Graphics)), CenterAline)
                     LineY = LineY + Fnt.GetHeight(e.Graphics) + 4
                 Next
                 NextLabel = NextLabel + 1

@@ -17,6 +17,11 @@ Public Class PrintingTests
     Private Class BitmapPrinter
         Inherits PrintController
         Public ReadOnly Pages As New List(Of Bitmap)
+        Public Overrides ReadOnly Property IsPreview As Boolean
+            Get
+                Return True
+            End Get
+        End Property
         Public Overrides Function OnStartPage(ByVal document As PrintDocument, ByVal e As PrintPageEventArgs) As Graphics
             Pages.Add(New Bitmap(850, 1100))
             Dim g As Graphics = Graphics.FromImage(Pages.Last)
@@ -48,7 +53,7 @@ Public Class PrintingTests
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title) Values(10101,'T10-A'),(10102,'T10-B')")
         Dim p As New BitmapPrinter
         Dim f As New frmAdmitCardPrinting
-        f.Show()
+        ShowChild(f)
         f.txtFromAccNo.Text = "10101" : f.txtToAccNo.Text = "10102"
         f.PD.PrintController = p
         f.cmdPrint.PerformClick()
@@ -67,7 +72,7 @@ Public Class PrintingTests
         Using box As New MsgBoxCatcher(DialogResult.OK)
             For Each t As String() In New String()() {New String() {"10105", "10104"}, New String() {"10990", "10999"}}
                 Dim f As New frmAdmitCardPrinting
-                f.Show()
+                ShowChild(f)
                 f.PD.PrintController = p
                 f.txtFromAccNo.Text = t(0) : f.txtToAccNo.Text = t(1)
                 f.cmdPrint.PerformClick()
@@ -85,7 +90,7 @@ Public Class PrintingTests
         DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,ClassNo,BookNo,PrnLang) Values(10111,'T10-C','891.4','T12','English'),(10112,'T10-D','1.1','A1','T10R'),(10113,'T10-E','','','English')")
         Dim p As New BitmapPrinter
         Dim f As New frmSignPrint
-        f.Show()
+        ShowChild(f)
         f.cmdSetup.PerformClick()
         f.txtLeftMargin.Text = "40" : f.txtTopMargin.Text = "30" : f.txtLabelWidth.Text = "20" : f.txtLabelHeight.Text = "200"
         f.cmdSave.PerformClick()
@@ -116,7 +121,7 @@ Public Class PrintingTests
         End Using
         Dim p As New BitmapPrinter
         Dim f As New frmCardPrinting
-        f.Show()
+        ShowChild(f)
         f.cmbMemberType.Text = "T10T"
         f.txtFromID.Text = "10121" : f.txtToID.Text = "10123"
         f.PD.PrintController = p
