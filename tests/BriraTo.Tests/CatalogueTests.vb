@@ -83,6 +83,7 @@ Public Class CatalogueTests
             Dim f As Form = OpenCopy(NewForm(), nameBox, name, copy)
             Assert.Equal("NEW", C(f, "txtOperation").Text)
             C(f, "cmbPlace").Text = "Rack " & copy
+            C(f, "cmbPrintLang").Text = "English"
             Assert.Equal("Do you want to save this record?", Save(f))
             CloseForms()
             Assert.Equal("Rack " & copy, DbFixture.Sql(sqlPlace, name, PubDate, copy))
