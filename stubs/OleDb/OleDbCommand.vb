@@ -3,8 +3,6 @@
 ' [bracketed] names become "quoted" lower-case ones. BACKUP DATABASE, RESTORE FILELISTONLY and
 ' RESTORE DATABASE, which PostgreSQL has no statement for, are carried out here with pg_dump and
 ' pg_restore.
-Imports System.Collections.Generic
-Imports System.Diagnostics
 Imports System.IO
 Imports System.Text
 Imports System.Text.RegularExpressions

@@ -2,7 +2,6 @@
 ' The rows are read into memory when the command runs, so the connection stays free for other
 ' commands while this reader is open (SQL Server's provider allows that). The typed getters convert,
 ' so GetInt32 reads a PostgreSQL bigint Count(*) and GetByte a smallint, as they did on SQL Server.
-Imports System.Collections.Generic
 Imports System.Globalization
 
 Namespace Global.System.Data.OleDb

@@ -1,6 +1,5 @@
 ' Stand-in for SQL Server's OLE DB provider (System.Data.OleDb) over PostgreSQL, through Npgsql.
 ' Parameters are bound by position to the "?" markers; their names are ignored.
-Imports System.Collections.Generic
 Imports System.Globalization
 Imports Npgsql
 Imports NpgsqlTypes
