@@ -6,17 +6,25 @@ Public Class frmMagazineEntry
     ''' and a refused or turned-down delete sets 2 again.
     ''' </summary>
     Public byteOperation As Byte
-    Private Perm As New DatabaseLibrary.PermissionOnCCC(610)
+    Private Perm As DatabaseLibrary.PermissionOnCCC
+    ''' <summary>
+    ''' What frmJournalEntry, which inherits this form, sets otherwise: the service code, the file
+    ''' and the word for the item.
+    ''' </summary>
+    Protected ServiceNo As Short = 610
+    Protected FileTable As String = "L_MagazineFile"
+    Protected Kind As String = "Magazine"
 
     Private Sub frmMagazineEntry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Perm = New DatabaseLibrary.PermissionOnCCC(ServiceNo)
         Dim con As New OleDbConnection With {.ConnectionString = DatabaseLibrary.ConString}
         con.Open()
         Me.MdiParent = MDIParent1
 
         '*** Forming Combo Boxes ***
-        FillCombo(cmbFrequency, "Select Distinct FrequencyofArrival From L_MagazineFile", con)
-        FillCombo(cmbCategory, "Select Distinct Category From L_MagazineFile", con)
-        FillCombo(cmbPlace, "Select Distinct Place From L_MagazineFile", con)
+        FillCombo(cmbFrequency, "Select Distinct FrequencyofArrival From " & FileTable, con)
+        FillCombo(cmbCategory, "Select Distinct Category From " & FileTable, con)
+        FillCombo(cmbPlace, "Select Distinct Place From " & FileTable, con)
         FillCombo(cmbPrintLang, "Select Distinct PrintLanguage From L_Language", con)
         con.Close()
         ' Setting the language fires cmbPrintLang_SelectedValueChanged, which loads the title list.
@@ -90,13 +98,13 @@ Public Class frmMagazineEntry
     Private Sub SaveData()
         If byteOperation = 5 Then           '*** Display
         ElseIf Perm.AddNew <> "Y" And byteOperation = 1 Then
-            MsgBox("You are not authorised to make new magazines entry.", MsgBoxStyle.Information)
+            MsgBox("You are not authorised to make new " & LCase(Kind) & "s entry.", MsgBoxStyle.Information)
         ElseIf Perm.Modify <> "Y" And byteOperation = 2 Then
-            MsgBox("You are not authorised to modify magazines details.", MsgBoxStyle.Information)
+            MsgBox("You are not authorised to modify " & LCase(Kind) & "s details.", MsgBoxStyle.Information)
         ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
-            MsgBox("You are not authorised to delete the record of magazines.", MsgBoxStyle.Information)
+            MsgBox("You are not authorised to delete the record of " & LCase(Kind) & "s.", MsgBoxStyle.Information)
         ElseIf Trim(cmbTitle.Text) = "" Then
-            MsgBox("Magazine Title Should Not be Blank", MsgBoxStyle.Critical)
+            MsgBox(Kind & " Title Should Not be Blank", MsgBoxStyle.Critical)
             cmbTitle.Focus()
         ElseIf Val(txtCopyID.Text) = 0 Then
             MsgBox("Copy ID Should Not be Blank", MsgBoxStyle.Critical)
@@ -104,7 +112,7 @@ Public Class frmMagazineEntry
         ElseIf byteOperation = 1 And IsCopyExist() Then
             MsgBox("This Copy Already Exists.", MsgBoxStyle.Critical)
             txtCopyID.Focus()
-        ElseIf byteOperation = 3 And IsMagazineIssued(cmbTitle.Text, dtPublishDate.Value.Date, Integer.Parse(txtCopyID.Text)) Then
+        ElseIf byteOperation = 3 And IsCopyIssued() Then
             MsgBox("Deletion Ristricted...! This copy is issued.", MsgBoxStyle.Critical)
             txtOperation.Text = "MODIFY"
             byteOperation = 2
@@ -117,13 +125,13 @@ Public Class frmMagazineEntry
                 Dim TXN As OleDbTransaction = con.BeginTransaction
                 Try
                     If byteOperation = 3 Then
-                        cmd = New OleDbCommand("Delete From L_MagazineFile Where Title=? And PublishDate=? And SameCopyID=?", con)
+                        cmd = New OleDbCommand("Delete From " & FileTable & " Where Title=? And PublishDate=? And SameCopyID=?", con)
                     Else
                         ' Insert and update take the same parameters in the same order.
                         If byteOperation = 1 Then
-                            cmd = New OleDbCommand("Insert Into L_MagazineFile (FrequencyofArrival,Category,Volum,Place,CDInfo,Reference,PrnLang,Title,PublishDate,SameCopyID) Values(?,?,?,?,?,?,?,?,?,?)", con)
+                            cmd = New OleDbCommand("Insert Into " & FileTable & " (FrequencyofArrival,Category,Volum,Place,CDInfo,Reference,PrnLang,Title,PublishDate,SameCopyID) Values(?,?,?,?,?,?,?,?,?,?)", con)
                         Else
-                            cmd = New OleDbCommand("Update L_MagazineFile Set FrequencyofArrival=?, Category=?, Volum=?, Place=?, CDInfo=?, Reference=?, PrnLang=? Where Title=? And PublishDate=? And SameCopyID=?", con)
+                            cmd = New OleDbCommand("Update " & FileTable & " Set FrequencyofArrival=?, Category=?, Volum=?, Place=?, CDInfo=?, Reference=?, PrnLang=? Where Title=? And PublishDate=? And SameCopyID=?", con)
                         End If
                         cmd.Parameters.Add(New OleDbParameter("@FrequencyofArrival", Trim(cmbFrequency.Text)))
                         cmd.Parameters.Add(New OleDbParameter("@Category", Trim(cmbCategory.Text)))
@@ -146,7 +154,7 @@ Public Class frmMagazineEntry
                 End Try
                 ' The form reopens empty in new mode.
                 ExitPoint()
-                ShowMagazineEntryForm(1)
+                ShowNewForm()
             ElseIf byteOperation = 3 Then
                 txtOperation.Text = "MODIFY"
                 byteOperation = 2
@@ -154,10 +162,18 @@ Public Class frmMagazineEntry
         End If
     End Sub
 
+    Protected Overridable Function IsCopyIssued() As Boolean
+        Return IsMagazineIssued(cmbTitle.Text, dtPublishDate.Value.Date, Integer.Parse(txtCopyID.Text))
+    End Function
+
+    Protected Overridable Sub ShowNewForm()
+        ShowMagazineEntryForm(1)
+    End Sub
+
     Private Function IsCopyExist() As Boolean
         Dim con As New OleDbConnection With {.ConnectionString = DatabaseLibrary.ConString}
         con.Open()
-        Dim cmd As New OleDbCommand("Select Count(*) From L_MagazineFile Where Title=? And PublishDate=? And SameCopyID=?", con)
+        Dim cmd As New OleDbCommand("Select Count(*) From " & FileTable & " Where Title=? And PublishDate=? And SameCopyID=?", con)
         AddKeyParameters(cmd)
         IsCopyExist = CInt(cmd.ExecuteScalar) > 0
         con.Close()
@@ -165,12 +181,12 @@ Public Class frmMagazineEntry
 
     Private Sub PrintData()
         If Perm.Display <> "Y" Then
-            MsgBox("You are not authorised to show the details of magazines.", MsgBoxStyle.Information)
+            MsgBox("You are not authorised to show the details of " & LCase(Kind) & "s.", MsgBoxStyle.Information)
             Exit Sub
         End If
         Dim con As New OleDbConnection With {.ConnectionString = DatabaseLibrary.ConString}
         con.Open()
-        Dim cmd As New OleDbCommand("Select FrequencyofArrival,Category,Volum,Place,CDInfo,Reference,PrnLang From L_MagazineFile Where Title=? And PublishDate=? And SameCopyID=?", con)
+        Dim cmd As New OleDbCommand("Select FrequencyofArrival,Category,Volum,Place,CDInfo,Reference,PrnLang From " & FileTable & " Where Title=? And PublishDate=? And SameCopyID=?", con)
         AddKeyParameters(cmd)
         Dim DR As OleDbDataReader = cmd.ExecuteReader
         If DR.Read Then
@@ -216,7 +232,7 @@ Public Class frmMagazineEntry
         txtCDInfo.Font = fnt
         Dim con As New OleDbConnection With {.ConnectionString = DatabaseLibrary.ConString}
         con.Open()
-        Dim cmd As New OleDbCommand("Select Distinct Title From L_MagazineFile Where PrnLang=?", con)
+        Dim cmd As New OleDbCommand("Select Distinct Title From " & FileTable & " Where PrnLang=?", con)
         cmd.Parameters.Add(New OleDbParameter("@PrnLang", Trim(cmbPrintLang.Text)))
         Dim dR As OleDbDataReader = cmd.ExecuteReader
         cmbTitle.Items.Clear()

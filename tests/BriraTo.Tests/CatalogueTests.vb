@@ -19,12 +19,17 @@ Public Class CatalogueTests
     End Function
 
     Private Shared Sub Run(ByVal f As Form, ByVal method As String, ByVal ParamArray args() As Object)
-        f.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
+        ' A form that inherits another (frmJournalEntry) finds its handlers in the base class.
+        Dim t As Type = f.GetType()
+        While t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            t = t.BaseType
+        End While
+        t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
     End Sub
 
     ''' <summary>Ctrl+&lt;key&gt; through the form's KeyDown handler, as the keyboard does.</summary>
     Private Shared Sub CtrlKey(ByVal f As Form, ByVal key As Keys, Optional ByVal modifier As Keys = Keys.Control)
-        Run(f, IIf(TypeOf f Is frmWriteoffBooks, "frmIssueReturn", f.Name) & "_KeyDown", f, New KeyEventArgs(modifier Or key))
+        Run(f, "OnKeyDown", New KeyEventArgs(modifier Or key))
     End Sub
 
     ''' <summary>Ctrl+S (or Ctrl+D) through the form's key handler, answering Yes; returns the message texts.</summary>
