@@ -2,7 +2,7 @@
 # Sets up the AutoLib PostgreSQL database.
 # Usage: scripts/setup-db.sh [--fresh] [DBNAME] [OUTDIR]
 #   DBNAME  database name (default AutoLib; PostgreSQL's name is its lower case)
-#   OUTDIR  folder that gets ConnectionString.Txt (default src/bin/Debug/net48)
+#   OUTDIR  folder that gets ConnectionString.Txt when it has none (default src/bin/Debug/net48)
 #   --fresh drop the database first and create it anew from src/Database/AutoLib.sql
 # Starts PostgreSQL 15 (cluster "main") if it is not running, creates the role autolib
 # (password autolib) if missing and the database from src/Database/AutoLib.sql if missing.
@@ -59,8 +59,10 @@ if [ "$(psql_admin -tAc "SELECT 1 FROM pg_database WHERE datname = 'officesys'")
     PGPASSWORD=autolib psql -X -q -v ON_ERROR_STOP=1 -h localhost -U autolib -d officesys -f "$ROOT/stubs/OfficeSys/officesys.sql"
 fi
 
-# Connection strings for the program (Initial Catalog directly followed by ;Data Source=).
+# Connection strings for the program (Initial Catalog directly followed by ;Data Source=). A
+# ConnectionString.Txt already there is kept (Utility > Connection To Database Server writes it),
+# unless --fresh.
 mkdir -p "$OUTDIR"
-printf 'Provider=SQLOLEDB;Initial Catalog=%s;Data Source=localhost;User ID=autolib;Password=autolib\r\n' "$DBNAME" > "$OUTDIR/ConnectionString.Txt"
+[ "$FRESH" = 0 ] && [ -f "$OUTDIR/ConnectionString.Txt" ] || printf 'Provider=SQLOLEDB;Initial Catalog=%s;Data Source=localhost;User ID=autolib;Password=autolib\r\n' "$DBNAME" > "$OUTDIR/ConnectionString.Txt"
 printf 'Provider=SQLOLEDB;Initial Catalog=OfficeSys;Data Source=localhost;User ID=autolib;Password=autolib\r\n' > "$OUTDIR/ConnectionStringOfficeSys.Txt"
-echo "Database $DB ready; wrote $OUTDIR/ConnectionString.Txt"
+echo "Database $DB ready; connection string in $OUTDIR/ConnectionString.Txt"

@@ -145,7 +145,7 @@ Module DatabaseLibrary
                 ' file.
                 Cnstr = Con.ConnectionString
                 FNo = FreeFile()
-                FileOpen(FNo, My.Application.Info.DirectoryPath & "\ConnectionString.TXT", OpenMode.Output)
+                FileOpen(FNo, My.Application.Info.DirectoryPath & "\ConnectionString.Txt", OpenMode.Output)
                 PrintLine(FNo, Cnstr)
                 FileClose(FNo)
                 ConString = Cnstr

@@ -93,6 +93,7 @@ Public Class frmImageManagement
         cn.ConnectionString = ConString
         cn.Open()
         If Trim(txtMemberID.Text) <> "" Then
+            picPhotograph.ImageLocation = Nothing
             cmd = New OleDbCommand("Select MemberID From P_Photograph Where MemberID=? And MemberType=? ", cn)
             cmd.Parameters.Add(New OleDbParameter("@MemberID", Long.Parse(txtMemberID.Text)))
             cmd.Parameters.Add(New OleDbParameter("@MemberType", CType(Trim(cmbMemberType.Text), String)))
@@ -283,6 +284,7 @@ Public Class frmImageManagement
         cn.ConnectionString = ConString
         cn.Open()
         If Trim(txtImageID.Text) <> "" Then
+            picImage.ImageLocation = Nothing
             cmd = New OleDbCommand("Select PictureID,Picture From P_UsedPicture Where PictureID=? ", cn)
             cmd.Parameters.Add(New OleDbParameter("@PictureID", Trim(txtImageID.Text)))
             dr = cmd.ExecuteReader
@@ -353,6 +355,7 @@ Public Class frmImageManagement
                     End If
                     Tran.Commit()
                     cn.Close()
+                    txtOperation1.Text = "MODIFY"
 
                 Catch ex As Exception
                     MsgBox(ex.Message)
@@ -422,6 +425,7 @@ Public Class frmImageManagement
         cn.ConnectionString = ConString
         cn.Open()
         If Trim(txtAccessionNo.Text) <> "" Then
+            picBookImage.ImageLocation = Nothing
             cmd = New OleDbCommand("Select AccessionNumber From L_BooksImage Where AccessionNumber=? ", cn)
             cmd.Parameters.Add(New OleDbParameter("@AccessionNumber", CType(Trim(txtAccessionNo.Text), Long)))
             dr = cmd.ExecuteReader

@@ -368,11 +368,11 @@ Public Class MDIParent1
 
     Private Sub MnBarCodePrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnBarCodePrinting.Click
         ' The Bar Code Printing menu item opens frmAdmitCardPrinting.
-        frmAdmitCardPrinting.Show()
+        ShowChild(frmAdmitCardPrinting)
     End Sub
 
     Private Sub MNSignPrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSignPrinting.Click
-        frmSignPrint.Show()
+        ShowChild(frmSignPrint)
     End Sub
 
     Private Sub MnUpdateStudentInfoFromOfficeSys_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnUpdateStudentInfoFromOfficeSys.Click
@@ -380,6 +380,6 @@ Public Class MDIParent1
     End Sub
 
     Private Sub mnWriteoffBooks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnWriteoffBooks.Click
-        frmWriteoffBooks.Show()
+        ShowChild(frmWriteoffBooks)
     End Sub
 End Class

@@ -491,6 +491,13 @@ Public Class frmIssueReturn
                         Con.Close()
                         Exit Sub
                     End If
+                    ' The grid holds the member's open loans between its header and its blank last row.
+                    If byteOperation = 1 And Grid.Rows - 2 >= getMaxNoBooksToIssue(Trim(cmbMemberType.Text)) Then
+                        MsgBox("This member already has the most books the member type allows. No more can be issued.", MsgBoxStyle.Critical)
+                        txtMemberId.Focus()
+                        Con.Close()
+                        Exit Sub
+                    End If
                 End If
                 If byteOperation = 3 Then txtOperation.Text = "DEL"
                 ShowQuit(byteOperation)

@@ -40,6 +40,11 @@ Public Class frmMenu
         G__tmpMemberType = GetEnvironment("DefaultMemberType", G__CURRENT_UID)
         G__VOUCHER_DATE_POLICY = GetEnvironment("VoucherDtPolicy")
         G__VOUCHER_NUMBER_POLICY = GetEnvironment("VoucherNoPolicy")
+        ' The print language the entry and issue/return screens start with: the first of L_Language.
+        Dim Con As New OleDb.OleDbConnection With {.ConnectionString = ConString}
+        Con.Open()
+        G__PRINT_LANG = Trim(New OleDb.OleDbCommand("Select PrintLanguage From L_Language", Con).ExecuteScalar & "")
+        Con.Close()
         lblDate.Text = "Today is:[" & Format(G__CUR_DATE, "dd-MMM-yyyy") & "]"
     End Sub
 

@@ -86,7 +86,7 @@ Public Class frmUserCreation
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim KeyAscii As Short
-        KeyAscii = CShort(Asc(e.keyAscii))
+        KeyAscii = e.keyAscii
         If KeyAscii = 49 Then
             ByteOperation = 2
             PrintData(Grid.TextMatrix(Grid.Row, 5))

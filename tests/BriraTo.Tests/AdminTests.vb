@@ -39,6 +39,13 @@ Public Class AdminTests
         SaveUser(2, "U11A", "New Name", DialogResult.Yes)
         Assert.Equal("New Name", GetUserNameToCode("U11A"))
         Assert.Equal("New Name", frmLogin.UserNameFor("U11A", "pw"))
+        ' 1 pressed on a user's row of the grid loads that user.
+        Dim g As New frmUserCreation With {.ByteOperation = 1}
+        ShowChild(g)
+        g.Grid.Row = Enumerable.Range(1, g.Grid.Rows - 1).First(Function(r) g.Grid.TextMatrix(r, 5) = "U11A")
+        g.GetType().GetMethod("Grid_KeyPressEvent", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, New Object() {g.Grid, New AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent(Asc("1"))})
+        Assert.Equal("U11A New Name 2", g.txtUserID.Text & " " & g.txtUserName.Text & " " & g.ByteOperation)
+        g.Close()
 
         Assert.Equal("Deletion Ristricted...! You Are Current User.", SaveUser(3, "ADMIN", "Administrator", DialogResult.Yes))
         G__CURRENT_UID = "U11B"
@@ -138,7 +145,8 @@ Public Class AdminTests
     End Sub
 
     Private Sub Connection()
-        Dim Good As String = ConString
+        Dim Saved As String = ConString
+        Dim Good As String = Replace(Saved, "Catalog=" & CStr(DbFixture.Sql("Select current_database()")) & ";", "Catalog=OfficeSys;", , , CompareMethod.Text)
         Dim Typed As String = ""
         Using t As New Threading.Timer(Sub(s)
                                            Dim d As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Name = "DataLinkDialog" AndAlso x.Visible)
@@ -151,12 +159,24 @@ Public Class AdminTests
             Using box As New MsgBoxCatcher
                 Typed = Replace(Good, "Password=autolib", "Password=wrong")
                 Assert.False(ReSetConnectionString())
-                Assert.Equal(Good, ConString)
+                Assert.Equal(Saved, ConString)
                 Typed = Good
                 Assert.True(ReSetConnectionString())
                 Assert.Equal("Connection Error... | Connection Successful.", box.All)
             End Using
         End Using
-        Assert.Equal(Good, Trim(IO.File.ReadAllLines(IO.Path.Combine(BriraTo.My.MyProject.Application.Info.DirectoryPath, "ConnectionString.Txt"))(0)))
+        ' The next start reads what was saved.
+        ConString = ""
+        G__CONNECTION.Close()
+        Dim File As String = IO.Path.Combine(BriraTo.My.MyProject.Application.Info.DirectoryPath, "ConnectionString.Txt")
+        Try
+            Assert.True(OpenConnection())
+            Assert.Equal(Good, ConString)
+            Assert.Equal("officesys", DbFixture.Sql("Select current_database()"))
+        Finally
+            IO.File.WriteAllText(File, Saved & vbCrLf)
+            G__CONNECTION.Close()
+            OpenConnection()
+        End Try
     End Sub
 End Class

@@ -159,7 +159,7 @@ Public Class CatalogueTests
         f.txtNoofBooks.Text = "3"
         Save(f)
         CloseForms()
-        Assert.Equal(3, CInt(DbFixture.Sql("Select Count(*) From L_AccessionRegister Where Title=? And AccessionNo Between 5001 And 5003", "T5-Book")))
+        Assert.Equal(3, CInt(DbFixture.Sql("Select Count(*) From L_AccessionRegister Where Title=? And AccessionNo Between 5001 And 5003 And PrnLang='English'", "T5-Book")))
         Dim g As frmBooksEntry = OpenBook(5002)
         Assert.Equal("T5-Book", g.cmbTitle.Text)
         g.txtEdition.Text = "Second"
@@ -197,7 +197,7 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub ImageManagementSavesAndShowsBookCoverMemberPhotoAndUsedPicture()
-        DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5020,'T5-Pictured','A5',?)", Today)
+        DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author,PurDate) Values(5020,'T5-Pictured','A5',?),(5021,'T5-Plain','A5',?)", Today, Today)
         DbFixture.Sql("Insert Into L_MemberType (MemberType) Values('T5')")
         DbFixture.Sql("Insert Into L_Members (MemberID,MemberType,MemberName) Values(5020,'T5','M5')")
         Dim f As New frmImageManagement
@@ -215,9 +215,14 @@ Public Class CatalogueTests
             Run(f, "cmdSaveBook_Click", f, EventArgs.Empty)
             Run(f, "cmbSave_Click", f, EventArgs.Empty)
             Run(f, "cmdSaveImg_Click", f, EventArgs.Empty)
+            ' Saved again, the new picture is updated; a book loaded next gets no picture chosen for the last.
+            Run(f, "cmdSaveImg_Click", f, EventArgs.Empty)
+            f.txtAccessionNo.Text = "5021"
+            Run(f, "txtAccessionNo_LostFocus", f, EventArgs.Empty)
+            Run(f, "cmdSaveBook_Click", f, EventArgs.Empty)
             Assert.Equal("", box.All)
         End Using
-        Assert.Equal("1 1 1", DbFixture.Sql("Select (Select Count(*) From L_BooksImage Where AccessionNumber=5020 And CoverPage Is Not Null) || ' ' || (Select Count(*) From P_Photograph Where MemberID=5020) || ' ' || (Select Count(*) From P_UsedPicture Where PictureID='T5-Logo')"))
+        Assert.Equal("1 1 1 0", DbFixture.Sql("Select (Select Count(*) From L_BooksImage Where AccessionNumber=5020 And CoverPage Is Not Null) || ' ' || (Select Count(*) From P_Photograph Where MemberID=5020) || ' ' || (Select Count(*) From P_UsedPicture Where PictureID='T5-Logo') || ' ' || (Select Count(*) From L_BooksImage Where AccessionNumber=5021)"))
         CloseForms()
         Dim g As New frmImageManagement
         Open(g)

@@ -3,14 +3,14 @@ Imports BriraTo
 
 ''' <summary>
 ''' Issue/return of the four kinds of items, fine submission and update transaction, driven through
-''' the forms' own code. Member type T7A fines 1 a day up to 7 late days, 2 a day up to 15, then 5.
+''' the forms' own code. Member type T7A lends one book at a time and fines 1 a day up to 7 late days, 2 a day up to 15, then 5.
 ''' </summary>
 <Collection("db")>
 Public Class CirculationTests
     Public Sub New(ByVal fx As DbFixture)
         DbFixture.StartProgram()
         Sql("Insert Into L_MemberType (MemberType,MaxNoBooks,MaxNoDays,IsFineCharged,Rupees1,TillDays1,IsChargePerDay1,Rupees2,TillDays2,IsChargePerDay2,Rupees3,IsChargePerDay3) " &
-            "Select 'T7A',5,14,'Y',1,7,'Y',2,15,'Y',5,'Y' Where Not Exists (Select 1 From L_MemberType Where MemberType='T7A')")
+            "Select 'T7A',1,14,'Y',1,7,'Y',2,15,'Y',5,'Y' Where Not Exists (Select 1 From L_MemberType Where MemberType='T7A')")
     End Sub
 
     Private Shared Function Sql(ByVal s As String, ByVal ParamArray v() As Object) As Object
@@ -53,6 +53,17 @@ Public Class CirculationTests
         Assert.Equal("N", Sql("Select IsReturned From L_IssueReturnRegister Where AccessionNo=7001 And MemberID=7001"))
         Assert.Equal(Sql("Select Count(*) From L_IssueReturnRegister Where IssuedByUser='ADMIN' And IssuedDate=?", Today).ToString(), BriraTo.My.MyProject.Forms.frmMenu.txtIssuedBooks.Text)
         Assert.Equal(0.0, TotalDueFine("T7A", 7001))
+        ' The member's one book is out, so the type's limit refuses a second.
+        Sql("Insert Into L_AccessionRegister (AccessionNo,Author,Title) Values(7006,'T7 Author','T7-Second')")
+        Dim s As frmIssueReturn = BookForm(7006)
+        s.cmbMemberType.Text = "T7A"
+        s.txtMemberId.Text = "7001"
+        Handler(s, "txtMemberId_LostFocus")
+        Using box As New MsgBoxCatcher(DialogResult.Yes)
+            Handler(s, "cmdSave_Click")
+            Assert.Equal("This member already has the most books the member type allows. No more can be issued.", box.All)
+        End Using
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From L_IssueReturnRegister Where AccessionNo=7006")))
 
         ' Issued 34 days ago for 14 days: 20 days late = 5 x 5 + 8 x 2 + 7 x 1.
         Sql("Update L_IssueReturnRegister Set IssuedDate=? Where AccessionNo=7001", Today.AddDays(-34))
