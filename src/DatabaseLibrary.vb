@@ -107,6 +107,7 @@ Module DatabaseLibrary
             ConString = CStrText
             SetConnectionString = True
         Catch ex As Exception
+            If FNo > 0 Then FileClose(FNo)
             MsgBox("Geting Database Connection Error...", MsgBoxStyle.Critical)
         End Try
     End Function
@@ -153,6 +154,8 @@ Module DatabaseLibrary
             End If
         Catch ex As Exception
             MsgBox("Connection Error...", MsgBoxStyle.Critical)
+        Finally
+            Con.Close()
         End Try
     End Function
 
@@ -333,6 +336,8 @@ Module DatabaseLibrary
             MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
             DBTrans.Rollback()
             SetEnvironment = 0
+            DBCon.close()
+            Exit Function
         End Try
 
         ' Refreshes the matching global so the running session sees the new value at once.
@@ -471,6 +476,7 @@ Module DatabaseLibrary
             MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
             DBTrans.Rollback()
         End Try
+        DBCon.Close()
     End Sub
 
     ''' <summary>
@@ -508,7 +514,7 @@ Module DatabaseLibrary
             If DBDRd.IsDBNull(0) Then IssuedBook = 0 Else IssuedBook = DBDRd.GetInt32(0)
         End If
 
-        DBCmd = Nothing : DBDRd = Nothing
+        DBDRd.Close() : DBCmd = Nothing : DBDRd = Nothing
 
         DBCmd = New OleDbCommand("Select Count(*) From L_IssueReturnRegister Where ReturnedToUser=? And IsReturned='Y' And ReturnedDate =" & MakeDateConstForDisp(G__CUR_DATE, G__DATABASE_ENV) & "  ", DBCon)
         DBCmd.Parameters.Add(New OleDbParameter("@ReturnedToUser", Trim(G__CURRENT_UID)))
@@ -517,7 +523,7 @@ Module DatabaseLibrary
             If DBDRd.IsDBNull(0) Then ReturnedBooks = 0 Else ReturnedBooks = DBDRd.GetInt32(0)
         End If
 
-        DBCmd = Nothing : DBDRd = Nothing
+        DBDRd.Close() : DBCmd = Nothing : DBDRd = Nothing
 
         'For Magazines
         DBCmd = New OleDbCommand("Select Count(*) From L_MagazineIssueReturn Where IssuedByUser=? And IssuedDate =" & MakeDateConstForDisp(G__CUR_DATE, G__DATABASE_ENV) & "  ", DBCon)
@@ -527,7 +533,7 @@ Module DatabaseLibrary
             If DBDRd.IsDBNull(0) Then IssuedMagazines = 0 Else IssuedMagazines = DBDRd.GetInt32(0)
         End If
 
-        DBCmd = Nothing : DBDRd = Nothing
+        DBDRd.Close() : DBCmd = Nothing : DBDRd = Nothing
 
         DBCmd = New OleDbCommand("Select Count(*) From L_MagazineIssueReturn Where ReturnedToUser=? And IsReturned='Y' And ReturnedDate =" & MakeDateConstForDisp(G__CUR_DATE, G__DATABASE_ENV) & "  ", DBCon)
         DBCmd.Parameters.Add(New OleDbParameter("@ReturnedToUser", Trim(G__CURRENT_UID)))
@@ -536,7 +542,7 @@ Module DatabaseLibrary
             If DBDRd.IsDBNull(0) Then ReturnedMagazines = 0 Else ReturnedMagazines = DBDRd.GetInt32(0)
         End If
 
-        DBCmd = Nothing : DBDRd = Nothing
+        DBDRd.Close() : DBCmd = Nothing : DBDRd = Nothing
 
         'For Newspapers
         DBCmd = New OleDbCommand("Select Count(*) From L_NewspaperIssueReturn Where IssuedByUser=? And IssuedDate =" & MakeDateConstForDisp(G__CUR_DATE, G__DATABASE_ENV) & "  ", DBCon)
@@ -546,7 +552,7 @@ Module DatabaseLibrary
             If DBDRd.IsDBNull(0) Then IssuedNewspaper = 0 Else IssuedNewspaper = DBDRd.GetInt32(0)
         End If
 
-        DBCmd = Nothing : DBDRd = Nothing
+        DBDRd.Close() : DBCmd = Nothing : DBDRd = Nothing
 
         DBCmd = New OleDbCommand("Select Count(*) From L_NewspaperIssueReturn Where ReturnedToUser=? And IsReturned='Y' And ReturnedDate =" & MakeDateConstForDisp(G__CUR_DATE, G__DATABASE_ENV) & "  ", DBCon)
         DBCmd.Parameters.Add(New OleDbParameter("@ReturnedToUser", Trim(G__CURRENT_UID)))
@@ -1173,6 +1179,8 @@ Module DatabaseLibrary
             MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
             DBTrans.Rollback()
             SetPrintSetupEnvironment = 0
+            DBCon.close()
+            Exit Function
         End Try
         SetPrintSetupEnvironment = 1
         DBCon.close()
