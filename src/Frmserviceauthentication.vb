@@ -6,6 +6,7 @@ Public Class frmServiceAuthentication
         Dim oRs As OleDb.OleDbDataReader
         oCn.ConnectionString = ConString
         oCn.Open()
+        Try
         Me.MdiParent = My.Forms.MDIParent1
         'fill combo with users
         oCm = New OleDb.OleDbCommand("Select U_ID From P_User Where Not U_ID='ADMIN'", oCn)
@@ -17,7 +18,9 @@ Public Class frmServiceAuthentication
         oCm = Nothing
         oRs = Nothing
         FillGrid()
+        Finally
         oCn.Close()
+        End Try
     End Sub
     Private Sub frmServiceAuthentication_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is on, so the form sees keys first: Esc (27) closes it and Enter (13) moves
@@ -43,6 +46,7 @@ Public Class frmServiceAuthentication
         Dim i As Integer
         oCn.ConnectionString = ConString
         oCn.Open()
+        Try
         oCm = New OleDb.OleDbCommand("Select DefaultPermission,ServiceNo,ServiceName,AddNew,Mod,Del,Disp,Prn,PrnDupt From P_Services Order By ServiceNo", oCn)
         oRs = oCm.ExecuteReader
         i = 0
@@ -75,7 +79,9 @@ Public Class frmServiceAuthentication
         Grid.Enabled = False
         oCm = Nothing
         oRs = Nothing
+        Finally
         oCn.Close()
+        End Try
     End Sub
     Private Sub cmbUser_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbUser.SelectedValueChanged
         Dim oCn As New OleDb.OleDbConnection
@@ -102,15 +108,16 @@ Public Class frmServiceAuthentication
         Dim oRs As OleDb.OleDbDataReader
         Dim i As Integer
         oCn.ConnectionString = ConString
+        FillGrid()
         oCn.Open()
         oCm = New OleDb.OleDbCommand("Select ServiceNo,Allowed,AddNew,Mod,Del,Disp,Prn,PrnDupt From P_ServiceAuthentication Where U_ID=? Order By ServiceNo", oCn)
         oCm.Parameters.AddWithValue("?", Trim(cmbUser.Text))
         oRs = oCm.ExecuteReader
-        i = 0
-        ' Rows are matched by position, not by ServiceNo. The i-th row read here goes to grid row
-        ' i, so the user's rows must line up one for one with P_Services in ServiceNo order. A
-        ' user with no rows keeps whatever the grid already shows.
+        ' Rows are matched by ServiceNo to the grid row holding that service. The grid is first
+        ' reloaded with the service defaults, so a service with no saved row keeps its default.
         While oRs.Read
+            i = FindServiceRow(CInt(oRs.GetValue(0)))
+            If i < 0 Then Continue While
             If Trim(oRs.GetString(1)) = "1" Then
                 Grid.Item(0, i).Value = True
             Else
@@ -122,10 +129,17 @@ Public Class frmServiceAuthentication
             Grid.Item(6, i).Value = Trim(oRs.GetString(5))
             Grid.Item(7, i).Value = Trim(oRs.GetString(6))
             Grid.Item(8, i).Value = Trim(oRs.GetString(7))
-            i = i + 1
         End While
         oCn.Close()
     End Sub
+
+    Private Function FindServiceRow(ByVal serviceNo As Integer) As Integer
+        Dim r As Integer
+        For r = 0 To Grid.RowCount - 1
+            If CInt(Grid.Item(1, r).Value) = serviceNo Then Return r
+        Next
+        Return -1
+    End Function
 
     Private Sub cmbSet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSet.Click
         Dim oCn As New OleDb.OleDbConnection
@@ -193,6 +207,8 @@ Public Class frmServiceAuthentication
         ' Any click on cell content counts as an unsaved change.
         cmbSet.Enabled = True
         cmdDefault.Enabled = True
+        ' Mono changes a tick only after CellMouseClick, so the Permission group follows it here too.
+        Grid_CellMouseClick(sender, Nothing)
     End Sub
     Private Sub Grid_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid.CellEnter
         If Grid.Enabled = False Then
@@ -302,8 +318,9 @@ Public Class frmServiceAuthentication
         End If
     End Sub
     Private Sub Grid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles Grid.CellMouseClick
-        ' The Permission group follows the Allowed tick of the current row.
-        If Grid.Item(0, Grid.CurrentCell.RowIndex).Value = True Then
+        ' The Permission group follows the Allowed tick of the current row, as shown even before
+        ' the cell's edit is committed.
+        If Grid.Item(0, Grid.CurrentCell.RowIndex).EditedFormattedValue = True Then
             grpPermission.Enabled = True
         Else
             grpPermission.Enabled = False

@@ -97,7 +97,7 @@ Public Class AdminTests
     End Sub
 
     Private Sub ServiceAuthentication()
-        DbFixture.Sql("Insert Into P_User (U_ID,U_Name,Password,Active) Values('U11R','Rights','x','Y')")
+        DbFixture.Sql("Insert Into P_User (U_ID,U_Name,Password,Active) Values('U11R','Rights','x','Y'),('U11S','No rights saved','x','Y')")
         Dim f As New frmServiceAuthentication
         ShowChild(f)
         f.cmbUser.Text = "U11R"
@@ -113,6 +113,15 @@ Public Class AdminTests
         f.cmbSet.PerformClick()
         Assert.True(CheckAuthentication(600, "U11R"))
         Assert.False(CheckAuthentication(500, "U11R"), "500 default")
+        ' The next user, with nothing saved, is shown the defaults and not U11R's rights.
+        Row = Enumerable.Range(0, f.Grid.RowCount).First(Function(i) CInt(f.Grid.Item(1, i).Value) = 500)
+        f.Grid.Item(0, Row).Value = True
+        f.GetType().GetMethod("Grid_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.Grid, New DataGridViewCellEventArgs(0, Row)})
+        f.cmbSet.PerformClick()
+        Assert.True(CheckAuthentication(500, "U11R"))
+        f.cmbUser.Text = "U11S"
+        f.cmbSet.PerformClick()
+        Assert.False(CheckAuthentication(500, "U11S"), "500 default for U11S")
         f.Close()
     End Sub
 
