@@ -174,5 +174,6 @@ Module ModuleLinkLibrary
             ' The Long value is converted to its decimal text on assignment.
             RegistrationTextBox.Text = objGetMemberIDList.lngRegNo
         End If
+        objGetMemberIDList.Dispose()
     End Sub
 End Module
