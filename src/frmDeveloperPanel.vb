@@ -138,6 +138,9 @@ Public Class frmDeveloperPanel
                 MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
                 Tran1.Rollback()
                 Con1.Close()
+                FileClose(FileNo)
+                Me.Close()
+                Exit Sub
             End Try
             FileClose(FileNo)
             FileNo = FreeFile()
