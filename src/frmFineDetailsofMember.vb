@@ -80,7 +80,7 @@ Public Class frmFineDetailsofMember
 
     Private Sub txtMemberId_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMemberId.LostFocus
         ' A blank ID clears the details, and cmdShow treats an empty name as an unknown member.
-        If Trim(txtMemberId.Text) <> "" Then
+        If Trim(txtMemberId.Text) <> "" AndAlso IsNumeric(txtMemberId.Text) Then
             PrintMemberInfo(cmbMemberType.Text, CLng(txtMemberId.Text))
         Else
             txtMemberName.Text = ""
@@ -96,6 +96,7 @@ Public Class frmFineDetailsofMember
         Dim Dtrd1 As OleDbDataReader
         MyConnG.ConnectionString = ConString
         MyConnG.open()
+        Try
         ' The parameters below bind to the two ? markers by position.
         Cmd1 = New OleDbCommand("Select MemberName,FatherName,Branch,Contact_No1,Contact_No2 From  L_Members Where MemberType=? And MemberID=?", MyConnG)
         Cmd1.Parameters.Add(New OleDbParameter("@MemberType", Trim(MemberType)))
@@ -120,7 +121,9 @@ Public Class frmFineDetailsofMember
         End If
         Cmd1 = Nothing
         Dtrd1 = Nothing
-        MyConnG.Close()
+        Finally
+            MyConnG.Close()
+        End Try
     End Sub
 
     Private Sub ExitPoint()
@@ -133,6 +136,7 @@ Public Class frmFineDetailsofMember
 
     Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
         ' An empty name is the only sign that the last lookup found no member.
+        txtMemberId_LostFocus(txtMemberId, EventArgs.Empty)
         If Trim(txtMemberName.Text) = "" Then
             MsgBox("Wrong Member ID.", MsgBoxStyle.Critical)
             txtMemberId.Focus()
@@ -192,7 +196,7 @@ Public Class frmFineDetailsofMember
                 cmd1.Parameters.Add(New OleDbParameter("@MemberID", txtMemberId.Text))
                 dtRd1 = cmd1.ExecuteReader()
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
                 ' Measured once from the 12-pixel row font and used for the page-break test in
                 ' both lists.
@@ -213,7 +217,7 @@ Public Class frmFineDetailsofMember
                 TotFine = 0
 
                 '======================= Print Main Headers ================
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font("Verdana", 18, FontStyle.Regular, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("Fine Details", MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 700, MyTempFont.GetHeight(e.Graphics)), CenterAline)
                 YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
@@ -260,7 +264,7 @@ Public Class frmFineDetailsofMember
 
             If IsPageHeader Then
 
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font("Verdana", 12, FontStyle.Bold, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("Fine Charges Details :-", MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
                 e.Graphics.DrawString("Page : " & Page, MyFont, Brushes.Black, LeftMarg + 660, YCo_ordinate)
@@ -321,7 +325,7 @@ Public Class frmFineDetailsofMember
             e.Graphics.DrawString("===========================================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyTempFont = Nothing
+            If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
             MyTempFont = New Font("Verdana", 12, FontStyle.Bold, GraphicsUnit.Pixel)
 
             e.Graphics.DrawString("Total Fine :", MyTempFont, Brushes.Black, LeftMarg + 540, YCo_ordinate)
@@ -361,7 +365,7 @@ Public Class frmFineDetailsofMember
 
             If IsPageHeader Then
 
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font("Verdana", 12, FontStyle.Bold, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("Fine Submission Details :-", MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
                 e.Graphics.DrawString("Page : " & Page, MyFont, Brushes.Black, LeftMarg + 660, YCo_ordinate)
@@ -402,7 +406,7 @@ Public Class frmFineDetailsofMember
             e.Graphics.DrawString("===========================================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyTempFont = Nothing
+            If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
             MyTempFont = New Font("Verdana", 12, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Total Submitted Fine :", MyTempFont, Brushes.Black, LeftMarg + 459, YCo_ordinate)
             e.Graphics.DrawString(IIf(TotSubmitedFine = 0, "NIL", FormatNum(TotSubmitedFine, 2)), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 600, YCo_ordinate, 150, MyTempFont.GetHeight(e.Graphics)), RightAline)
@@ -420,7 +424,7 @@ Public Class frmFineDetailsofMember
         ' zero result prints NIL.
         TotDueFine = OpBalFine + TotFine - TotSubmitedFine
 
-        MyTempFont = Nothing
+        If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
         MyTempFont = New Font("Verdana", 12, FontStyle.Bold, GraphicsUnit.Pixel)
         ' The balance and footer are drawn at the current Y on whichever page the payment list
         ' ended.
@@ -488,8 +492,8 @@ Public Class frmFineDetailsofMember
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         ' The top margin is capped at 150 and the page length raised to at least 550. For example,
         ' 200 is saved as 150 and 400 as 550. The left margin is stored as entered.
-        If CDbl(txtTopMargin.Text) > 150 Then txtTopMargin.Text = 150
-        If CDbl(txtPageLength.Text) < 550 Then txtPageLength.Text = 550
+        If Trim(txtTopMargin.Text) <> "" AndAlso CDbl(txtTopMargin.Text) > 150 Then txtTopMargin.Text = 150
+        If Trim(txtPageLength.Text) <> "" AndAlso CDbl(txtPageLength.Text) < 550 Then txtPageLength.Text = 550
         If Trim(txtTopMargin.Text) <> "" Then SetEnvironment("PR_RP3_TM", Trim(txtTopMargin.Text), "**", "")
         If Trim(txtLeftMargin.Text) <> "" Then SetEnvironment("PR_RP3_LM", Trim(txtLeftMargin.Text), "**", "")
         If Trim(txtPageLength.Text) <> "" Then SetEnvironment("PR_RP3_PL", Trim(txtPageLength.Text), "**", "")
