@@ -108,6 +108,8 @@ Public Class frmFineListOfAllMembers
                 Exit Sub
             End If
 
+            If dtRd1 IsNot Nothing Then dtRd1.Close()
+            MyConnG.Close()
             MyConnG.ConnectionString = DatabaseLibrary.ConString
 
             MyConnG.Open()
@@ -118,7 +120,7 @@ Public Class frmFineListOfAllMembers
             dtRd1 = cmd1.ExecuteReader
 
             'Set Font Here
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New System.Drawing.Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
 
             'Line height will differ from font to font. Line height is given by following.
@@ -137,7 +139,7 @@ Public Class frmFineListOfAllMembers
 
             'Prepare Heading
             SrNo = 0
-            MyTempFont = Nothing
+            If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
             MyTempFont = New System.Drawing.Font("Verdana", 18, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Fine List of All Members", MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 700, MyTempFont.GetHeight(e.Graphics)), CenterAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
@@ -151,7 +153,7 @@ Public Class frmFineListOfAllMembers
 
         If IsPageHeader = True Then
 
-            MyTempFont = Nothing
+            If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
             MyTempFont = New System.Drawing.Font("Verdana", 12, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Page : " & Page, MyFont, Brushes.Black, LeftMarg + 660, YCo_ordinate)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
@@ -202,7 +204,7 @@ Public Class frmFineListOfAllMembers
         e.Graphics.DrawString("===========================================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
         YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-        MyTempFont = Nothing
+        If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
         MyTempFont = New System.Drawing.Font("Verdana", 12, FontStyle.Bold, GraphicsUnit.Pixel)
         e.Graphics.DrawString("Total Members         :", MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
         ' A zero count or total prints as "NIL" instead of a number.
@@ -220,8 +222,6 @@ Public Class frmFineListOfAllMembers
         YCo_ordinate += MyFont.GetHeight(e.Graphics)
         ' The flags are reset here so that the next Show click starts again from the report header
         ' and opens a fresh reader.
-        strFixCond = ""
-
         IsReportHeader = True
         IsPageHeader = True
 
