@@ -10,6 +10,7 @@ Public Class frmGetMemberIDList
         Dim cn As New OleDb.OleDbConnection
         cn.ConnectionString = ConString
         cn.Open()
+        Try
         GridFind.Clear()
         GridFind.FormatString = "|<Member Name|<Member ID|<Branch|<Father's Name|"
         ' Starts with the header plus one empty row. The loop fills the last row, then appends a
@@ -44,7 +45,9 @@ Public Class frmGetMemberIDList
             rs = Nothing
             txtName.Focus()
         End With
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -55,7 +58,7 @@ Public Class frmGetMemberIDList
         If KeyAscii = 27 Then
             ExitPoint()
         ElseIf KeyAscii = 13 Then
-            lngRegNo = Long.Parse(GridFind.TextMatrix(GridFind.Row, 2))
+            If GridFind.Row >= GridFind.FixedRows Then lngRegNo = Long.Parse(GridFind.TextMatrix(GridFind.Row, 2))
             ExitPoint()
         End If
         e.KeyChar = Chr(KeyAscii)
