@@ -81,7 +81,7 @@ Public Class frmIssueReturn
         Dim intShift As Short = e.KeyData \ 65536
         If intKeyCode = Asc("S") And intShift = 2 Then
             SaveData()
-        ElseIf intKeyCode = Asc("D") And intShift = 2 And byteOperation <> 1 Then
+        ElseIf intKeyCode = Asc("D") And intShift = 2 And byteOperation <> 1 And byteOperation <> 5 Then
             e.SuppressKeyPress = True
             byteOperation = 3
             SaveData()
@@ -93,10 +93,12 @@ Public Class frmIssueReturn
             ' The accession box is locked while paging, so a record reached by navigation cannot
             ' be re-keyed to another book.
             txtAccessionNumber.Enabled = False
+            lngAccessionNo = 0
             PreAccNumber()
         ElseIf intKeyCode = 34 Then 'PgDn for Nxt.AccNo
             e.SuppressKeyPress = True
             txtAccessionNumber.Enabled = False
+            lngAccessionNo = 0
             NextAccNumber()
         End If
     End Sub
@@ -240,6 +242,11 @@ Public Class frmIssueReturn
                     ' Reference books stop here, before any issue or return mode is chosen.
                     If Trim(ReaderBook.GetString(5)) = "Y" Then
                         MsgBox("Reference Book Can't Be Issued.", vbInformation)
+                        txtAuthor.Text = ""
+                        txtTitle.Text = ""
+                        txtPublisher.Text = ""
+                        txtPages.Text = ""
+                        txtBookPlace.Text = ""
                         ComBook = Nothing
                         ReaderBook = Nothing
                         ConBook.Close()

@@ -108,14 +108,19 @@ Public Class CirculationTests
     <Fact>
     Public Sub ReferenceBookIsNotIssued()
         Sql("Insert Into L_AccessionRegister (AccessionNo,Author,Title,Reference) Values(7002,'T7 Author','T7-Ref','Y')")
+        Sql("Insert Into L_AccessionRegister (AccessionNo,Author,Title) Values(7003,'T7 Author','T7-Lendable')")
         Member(7002)
         Using box As New MsgBoxCatcher(DialogResult.Yes)
-            Dim f As frmIssueReturn = BookForm(7002)
+            ' A lendable book first puts the screen in issue mode.
+            Dim f As frmIssueReturn = BookForm(7003)
+            f.txtAccessionNumber.Text = "7002"
+            Handler(f, "txtAccessionNumber_LostFocus")
             Assert.Contains("Reference Book Can't Be Issued.", box.All)
             f.cmbMemberType.Text = "T7A"
             f.txtMemberId.Text = "7002"
             Handler(f, "txtMemberId_LostFocus")
             Handler(f, "cmdSave_Click")
+            f.Close()
         End Using
         Assert.Equal(0L, CLng(Sql("Select Count(*) From L_IssueReturnRegister Where AccessionNo=7002")))
     End Sub
