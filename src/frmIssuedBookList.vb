@@ -205,6 +205,7 @@ Public Class frmIssuedBookList
                 Exit Sub
             End If
 
+            MyConnG.Close()
             MyConnG.ConnectionString = ConString
             MyConnG.Open()
             If rdbIssuedMagazinesReport.Checked = True Then
@@ -230,6 +231,7 @@ Public Class frmIssuedBookList
                 AddIssuedByParameter()
                 dtRd1 = cmd1.ExecuteReader
             End If
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = Nothing
             ' Report fonts are sized in pixels: 12 for body text and 18 for the title lines.
             MyFont = New Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -247,6 +249,7 @@ Public Class frmIssuedBookList
             STot1 = 0
             STot2 = 0
 
+            If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
             MyTempFont = Nothing
             MyTempFont = New Font("Verdana", 18, FontStyle.Regular, GraphicsUnit.Pixel)
             ' The title and criteria lines are centred in a 700-unit band starting at the left
@@ -412,6 +415,7 @@ Public Class frmIssuedBookList
 
         e.Graphics.DrawString("=============================================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
         YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
+        If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
         MyTempFont = Nothing
         MyTempFont = New Font("Verdana", 12, FontStyle.Bold, GraphicsUnit.Pixel)
         If rdbIssuedMagazinesReport.Checked = True Then
