@@ -609,6 +609,7 @@ Public Class frmJournalIssueReturn
                 Me.txtOperation.Text = "MODIFY"
                 byteOperation = 2
             End If
+            ConnectionDetail.Close()
         End If
     End Sub
 
