@@ -19,6 +19,7 @@ Public Class frmLibraryCurrentStatus
 
         MyConnection.ConnectionString = ConString
         MyConnection.Open()
+        Try
 
         MdiParent = MDIParent1
 
@@ -33,6 +34,7 @@ Public Class frmLibraryCurrentStatus
         End If
         ' The Long becomes text by implicit conversion, allowed under Option Strict Off.
         lblTotBooks.Text = lngTot
+        MyDataReader.Close()
         MyCommand = Nothing
         MyDataReader = Nothing
 
@@ -48,6 +50,7 @@ Public Class frmLibraryCurrentStatus
             End If
         End If
         lblTotIssuedBooks.Text = lngTotIssued
+        MyDataReader.Close()
         MyCommand = Nothing
         MyDataReader = Nothing
 
@@ -65,6 +68,7 @@ Public Class frmLibraryCurrentStatus
             End If
         End If
         lblTotMagazine.Text = lngTot
+        MyDataReader.Close()
         MyCommand = Nothing
         MyDataReader = Nothing
 
@@ -78,6 +82,7 @@ Public Class frmLibraryCurrentStatus
             End If
         End If
         lblTotIssuedMagazine.Text = lngTotIssued
+        MyDataReader.Close()
         MyCommand = Nothing
         MyDataReader = Nothing
 
@@ -94,6 +99,7 @@ Public Class frmLibraryCurrentStatus
             End If
         End If
         lblTotJournal.Text = lngTot
+        MyDataReader.Close()
         MyCommand = Nothing
         MyDataReader = Nothing
 
@@ -107,12 +113,16 @@ Public Class frmLibraryCurrentStatus
             End If
         End If
         lblTotIssuedJournal.Text = lngTotIssued
+        MyDataReader.Close()
         MyCommand = Nothing
         MyDataReader = Nothing
 
         lblBalJournal.Text = lngTot - lngTotIssued
 
-        MyConnection.Close()
+        Finally
+            If MyDataReader IsNot Nothing Then MyDataReader.Close()
+            MyConnection.Close()
+        End Try
     End Sub
 
     Private Sub frmLibraryCurrentStatus_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
