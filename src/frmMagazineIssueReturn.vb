@@ -94,6 +94,7 @@ Public Class frmMagazineIssueReturn
             e.SuppressKeyPress = True
             byteOperation = 3
             SaveData()
+            byteOperation = 2
         ElseIf KeyCode = Keys.F And Shift = 2 And byteOperation = 1 And Me.ActiveControl.Name = txtMemberId.Name Then
             ShowFindAndSetMemberID(txtMemberId, cmbMemberType.Text)
         ElseIf KeyCode = Keys.PageUp Then
@@ -235,9 +236,12 @@ Public Class frmMagazineIssueReturn
                 txtMagazinePlace.Text = Trim(r.GetString(3))
                 txtNoOfCDs.Text = (r.GetString(4))
                 ' Copies marked Reference "Y" are never issued. The details stay shown, but the
-                ' issue/return mode is left unchanged.
+                ' copy selection is cleared so it can't be saved.
                 If Trim(r.GetString(5)) = "Y" Then
                     MsgBox("Reference Magazine Can't Be Issue.", MsgBoxStyle.Information)
+                    IsFromOuter = True
+                    cmbCopyID.SelectedIndex = -1
+                    IsFromOuter = False
                     c = Nothing
                     r = Nothing
                     Conn.Close()
@@ -273,6 +277,8 @@ Public Class frmMagazineIssueReturn
                     txtFine.Enabled = False
 
                     dtIssuedDate.Value = G__CUR_DATE
+                    txtForDays.Text = ""
+                    txtForDays.Text = getMaxNoDaysToIssue(cmbMemberType.Text)
                     txtFine.Text = ""
                     txtLateDays.Text = ""
                     txtMemberId.Text = ""
@@ -354,8 +360,9 @@ Public Class frmMagazineIssueReturn
         Else
             ' A blank ID clears the member panel. SaveData then refuses to save because the member
             ' name is empty.
-            If Trim(txtMemberId.Text) <> "" Then
-                PrintMemberInfo(cmbMemberType.Text, txtMemberId.Text)
+            Dim lngMemberID As Long
+            If Trim(txtMemberId.Text) <> "" AndAlso Long.TryParse(Trim(txtMemberId.Text), lngMemberID) Then
+                PrintMemberInfo(cmbMemberType.Text, lngMemberID)
             Else
                 txtMemberName.Text = ""
                 txtFatherName.Text = ""
