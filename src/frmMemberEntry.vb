@@ -387,6 +387,8 @@ Public Class frmMemberEntry
 
         If Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the profile of member.", MsgBoxStyle.Information)
+            txtOperation.Text = "MODIFY"
+            byteOperation = 2
             Exit Sub
         End If
 
