@@ -12,6 +12,7 @@ Public Class frmMemberList
             .Open()
         End With
 
+        Try
         Me.MdiParent = MDIParent1
 
         OleDbcomm = New OleDb.OleDbCommand("Select Distinct MemberType From L_Members", Oledbconn)
@@ -51,7 +52,9 @@ Public Class frmMemberList
 
         OleDbcomm = Nothing
 
-        Oledbconn.Close()
+        Finally
+            Oledbconn.Close()
+        End Try
 
     End Sub
 
@@ -98,7 +101,7 @@ Public Class frmMemberList
     End Sub
 
     Private Sub cmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
-        Dim objExcel As New Excel.Application
+        Dim objExcel As Excel.Application
         Dim Oledbconn As Object = New OleDb.OleDbConnection
         Dim Criteria As String
         Dim OleDbCommand As OleDb.OleDbCommand
@@ -128,6 +131,7 @@ Public Class frmMemberList
             Exit Sub
         End If
 
+        objExcel = New Excel.Application
         objExcel.Caption = "List of Members"
         objExcel.Workbooks.Add()
 
@@ -298,9 +302,9 @@ Public Class frmMemberList
             objExcel.Cells.Range("F" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.GetString(5))
             objExcel.Cells.Range("G" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.GetString(6))
             objExcel.Cells.Range("H" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.GetString(7))
-            objExcel.Cells.Range("I" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.GetString(8))
-            objExcel.Cells.Range("J" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.GetString(9))
-            objExcel.Cells.Range("K" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.GetString(10))
+            objExcel.Cells.Range("I" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.Item(8).ToString())
+            objExcel.Cells.Range("J" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.Item(9).ToString())
+            objExcel.Cells.Range("K" & Trim(CStr(intExcelCnt))).Value = Trim(OleDbDataReader.Item(10).ToString())
             intExcelCnt = intExcelCnt + 1
         End While
 
