@@ -571,7 +571,7 @@ Public Class frmNewspaperIssueReturn
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Int32.Parse(cmbCopyID.Text)))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@MemberID", Trim(txtMemberId.Text)))
-                        cmd.Parameters.Add(New OleDb.OleDbParameter("@ForDays", IIf(Trim(txtForDays.Text) = "", 0, Int32.Parse(txtForDays.Text))))
+                        cmd.Parameters.Add(New OleDb.OleDbParameter("@ForDays", If(Trim(txtForDays.Text) = "", 0, Int32.Parse(txtForDays.Text))))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@IsReturned", "N"))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@ReturnedDate", dtDueDate.Text))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", 0))
@@ -589,7 +589,7 @@ Public Class frmNewspaperIssueReturn
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@TransSeqDt", GetCurrentTimeStamp))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@IsReturned", "Y"))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@ReturnedDate", Format(G__CUR_DATE, "dd-MMM-yyyy")))
-                        cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", IIf(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
+                        cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", If(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@ReturnedToUser", Trim(G__CURRENT_UID)))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@NewspaperName", Trim(cmbNewspaperName.Text)))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
@@ -608,7 +608,7 @@ Public Class frmNewspaperIssueReturn
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@MemberID", Int64.Parse(txtMemberId.Text)))
 
-                        cmd.Parameters.Add(New OleDb.OleDbParameter("@ForDays", IIf(Trim(txtForDays.Text) = "", 0, Int32.Parse(txtForDays.Text))))
+                        cmd.Parameters.Add(New OleDb.OleDbParameter("@ForDays", If(Trim(txtForDays.Text) = "", 0, Int32.Parse(txtForDays.Text))))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@NewspaperName", Trim(cmbNewspaperName.Text)))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Int32.Parse(cmbCopyID.Text)))
@@ -621,7 +621,7 @@ Public Class frmNewspaperIssueReturn
                         ' change.
                         cmd = New OleDbCommand("Update L_NewspaperIssueReturn Set LateFine=? Where NewspaperName=? And PublishDate=? And SameCopyID=? And IsReturned='Y' And TransSeqDt=? And MemberType=? And MemberID=?", con)
 
-                        cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", IIf(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
+                        cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", If(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@NewspaperName", Trim(cmbNewspaperName.Text)))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
                         cmd.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Int32.Parse(cmbCopyID.Text)))
@@ -660,6 +660,7 @@ Public Class frmNewspaperIssueReturn
             ExitPoint()
             ModuleLinkLibrary.ShowNewspaperIssueReturnForm(OPERATION_ADD)
         Else
+            con.Close()
             ' A declined delete falls back to MODIFY so the shown transaction can still be edited.
             If byteOperation = OPERATION_DELETE Then
                 txtOperation.Text = "MODIFY"
