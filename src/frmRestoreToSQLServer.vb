@@ -31,8 +31,7 @@ Public Class frmRestoreToSQLServer
     End Sub
 
     Private Sub CmbOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbOpenFile.Click
-        FileDialog.ShowDialog()
-        ' On Cancel, FileName keeps its previous value, at first "OpenFileDialog1".
+        If FileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         lblBackupFile.Text = FileDialog.FileName
     End Sub
 
@@ -45,7 +44,6 @@ Public Class frmRestoreToSQLServer
         Dim DBName As String
         Dim clsAdd As Object = New OleDbConnection
         DBName = Trim(txtDatabaseName.Text)
-        Dim TransOleDB As OleDbTransaction
 
         If Trim(lblBackupFile.Text) = "" Then
             MsgBox("Must Select Backup From File Option", MsgBoxStyle.Critical, "Error...")
@@ -61,13 +59,11 @@ Public Class frmRestoreToSQLServer
         ' Uses the master connection, since the target database may not exist yet.
         clsAdd.ConnectionString = DatabaseLibrary.MasterDatabaseConString
         clsAdd.open()
-        TransOleDB = clsAdd.BeginTransaction
 
         Try
             ' The file list is read only so that a missing or unreadable backup fails here, before
             ' the restore; its rows are discarded.
             cmdUsedCarBack = New OleDbCommand("RESTORE FILELISTONLY FROM DISK = '" + Replace(lblBackupFile.Text, "'", "''") + "'", clsAdd)
-            cmdUsedCarBack.Transaction = TransOleDB
             cmdUsedCarBack.ExecuteNonQuery()
             cmdUsedCarBack = Nothing
 
@@ -77,15 +73,12 @@ Public Class frmRestoreToSQLServer
             cmdUsedCarBack = New OleDbCommand("RESTORE DATABASE [" + Replace(DBName, "]", "]]") + "] FROM DISK = '" + Replace(lblBackupFile.Text, "'", "''") + "' " & _
                                                 "With Move 'AutoLib_dat' TO '" + Replace(lblDatabaseFolder.Text, "'", "''") + "\" + Replace(DBName, "'", "''") + ".mdf' , " & _
                                                 "Move 'AutoLib_log' TO '" + Replace(lblDatabaseFolder.Text, "'", "''") + "\" + Replace(DBName, "'", "''") + ".ldf'", clsAdd)
-            cmdUsedCarBack.Transaction = TransOleDB
             cmdUsedCarBack.ExecuteNonQuery()
 
             MsgBox("Complete Restoring Database.")
-            TransOleDB.Commit()
         Catch ex As Exception
             MsgBox(ex.Message)
             MsgBox("Databse restoring error...", MsgBoxStyle.Critical, "Error")
-            TransOleDB.Rollback()
         End Try
 
         clsAdd.Close()
