@@ -9,7 +9,7 @@ Public Class frmSetup
 
     Private Sub frmSetup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Cmd As OleDbCommand
-        Dim Rs As OleDbDataReader
+        Dim Rs As OleDbDataReader = Nothing
         Dim Cnn As Object = New OleDbConnection
 
         Cnn.ConnectionString = ConString
@@ -42,11 +42,16 @@ Public Class frmSetup
         End If
 
         Cmd = New OleDbCommand("Select MemberType From L_MemberType", Cnn)
-        Rs = Cmd.ExecuteReader
+        Try
+            Rs = Cmd.ExecuteReader
 
-        While Rs.Read
-            cmbMemberType.Items.Add(Trim(Rs.GetString(0)))
-        End While
+            While Rs.Read
+                cmbMemberType.Items.Add(Trim(Rs.GetString(0)))
+            End While
+        Finally
+            If Rs IsNot Nothing Then Rs.Close()
+            Cnn.Close()
+        End Try
         Cmd = Nothing
         ' This runs after the items are loaded, because a DropDownList combo only shows text that
         ' matches one of its items. The member type is stored per user, under G__CURRENT_UID.
