@@ -72,6 +72,7 @@ Public Class frmUpdateTransaction
                 End While
                 CB1 = Nothing
                 CB2 = Nothing
+                DR.Close()
                 DR = Nothing
 
                 ' The delete must come after the loop above. Deleting first would lose the fines
@@ -97,6 +98,7 @@ Public Class frmUpdateTransaction
                 End While
                 CB1 = Nothing
                 CB2 = Nothing
+                DR.Close()
                 DR = Nothing
 
                 CB1 = New OleDbCommand("Delete From L_MagazineIssueReturn Where IsReturned='Y' And ReturnedDate <=" & MakeDateConstForDisp(dtReturnDate.Value, G__DATABASE_ENV), DBConnection)
@@ -117,6 +119,7 @@ Public Class frmUpdateTransaction
                 End While
                 CB1 = Nothing
                 CB2 = Nothing
+                DR.Close()
                 DR = Nothing
 
                 CB1 = New OleDbCommand("Delete From L_JournalIssueReturn Where IsReturned='Y' And ReturnedDate <=" & MakeDateConstForDisp(dtReturnDate.Value, G__DATABASE_ENV), DBConnection)
@@ -138,6 +141,7 @@ Public Class frmUpdateTransaction
                 End While
                 CB1 = Nothing
                 CB2 = Nothing
+                DR.Close()
                 DR = Nothing
 
                 CB1 = New OleDbCommand("Delete From L_NewspaperIssueReturn Where IsReturned='Y' And ReturnedDate <=" & MakeDateConstForDisp(dtReturnDate.Value, G__DATABASE_ENV), DBConnection)
@@ -155,6 +159,8 @@ Public Class frmUpdateTransaction
                 TransLL.Rollback()
                 Call DBConnection.Close()
             End Try
+        Else
+            Call DBConnection.Close()
         End If
 
     End Sub
@@ -194,6 +200,7 @@ Public Class frmUpdateTransaction
                 End While
                 CB1 = Nothing
                 CB2 = Nothing
+                DR.Close()
                 DR = Nothing
 
                 ' This runs only after all the subtractions, inside the same transaction, so a
@@ -212,6 +219,8 @@ Public Class frmUpdateTransaction
                 TransLL.Rollback()
                 Call DBConnection.Close()
             End Try
+        Else
+            Call DBConnection.Close()
         End If
 
     End Sub
