@@ -34,6 +34,7 @@ Public Class frmWriteoffBooks
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
 
         If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 Then
+            If ActiveControl Is txtAccessionNumber Then txtAccessionNumber_LostFocus(txtAccessionNumber, System.EventArgs.Empty)
             SaveData()
         ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And byteOperation <> 1 Then
             ' Keeps the D from reaching the focused text box.
@@ -214,6 +215,7 @@ Public Class frmWriteoffBooks
             Else
                 ' When a delete is not confirmed, the row still exists, so the mode goes back to
                 ' update.
+                cn.Close()
                 If byteOperation = 3 Then
                     byteOperation = 2
                 End If
