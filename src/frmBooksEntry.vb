@@ -125,7 +125,7 @@ Public Class frmBooksEntry
         ' Ctrl+S saves in whatever mode is current. Ctrl+D is ignored while entering a new record.
         If k = Keys.S And sh = 2 Then       '*** Saving Data   
             SaveData()
-        ElseIf k = Keys.D And sh = 2 And byteOperation <> 1 Then       '*** Deleting Data
+        ElseIf k = Keys.D And sh = 2 And byteOperation <> 1 And byteOperation <> 5 Then       '*** Deleting Data
             ' The key is suppressed so Ctrl+D does not also reach the focused control.
             e.SuppressKeyPress = True
             byteOperation = 3
@@ -370,6 +370,8 @@ Public Class frmBooksEntry
             MsgBox("You are not authorised to modify books details.", MsgBoxStyle.Information)
         ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the record of books.", MsgBoxStyle.Information)
+            txtOperation.Text = "MODIFY"
+            byteOperation = 2
         Else
             Dim con As New OleDbConnection       '*** MODIFY/Delete Operations
             Dim cmd As OleDbCommand

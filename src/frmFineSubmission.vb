@@ -135,6 +135,7 @@ Public Class frmFineSubmission
             Exit Sub
         ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the fine submission.", vbInformation)
+            byteOperation = 2
             Exit Sub
         End If
         If Trim(txtMemberName.Text) = "" Then

@@ -467,6 +467,7 @@ Public Class frmIssueReturn
             Exit Sub
         ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the issue/return details of books.", vbInformation)
+            byteOperation = 2
             Exit Sub
         Else
 

@@ -477,6 +477,7 @@ Public Class frmJournalIssueReturn
             Exit Sub
         ElseIf (Not Perm.Delete = "Y") And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the issue/return details of Journals.", MsgBoxStyle.Information)
+            byteOperation = 2
             Exit Sub
         End If
         Dim cmd As OleDb.OleDbCommand

@@ -103,6 +103,8 @@ Public Class frmMagazineEntry
             MsgBox("You are not authorised to modify " & LCase(Kind) & "s details.", MsgBoxStyle.Information)
         ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the record of " & LCase(Kind) & "s.", MsgBoxStyle.Information)
+            txtOperation.Text = "MODIFY"
+            byteOperation = 2
         ElseIf Trim(cmbTitle.Text) = "" Then
             MsgBox(Kind & " Title Should Not be Blank", MsgBoxStyle.Critical)
             cmbTitle.Focus()

@@ -102,6 +102,8 @@ Public Class frmMembersType
         End If
         If Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the member type.", MsgBoxStyle.Information)
+            txtOperation.Text = "MODIFY"
+            byteOperation = 2
             Exit Sub
         End If
         If Trim(cmbMemberType.Text) = "" Then

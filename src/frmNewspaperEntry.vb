@@ -94,6 +94,8 @@ Public Class frmNewspaperEntry
             MsgBox("You are not authorised to modify newspapers details.", MsgBoxStyle.Information)
         ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the record of newspapers.", MsgBoxStyle.Information)
+            txtOperation.Text = "MODIFY"
+            byteOperation = 2
         ElseIf Trim(cmbNewspaperName.Text) = "" Then
             MsgBox("Newspaper Name Should Not be Blank", MsgBoxStyle.Critical)
             cmbNewspaperName.Focus()

@@ -519,6 +519,7 @@ Public Class frmNewspaperIssueReturn
 
         If Perm.Delete = "Y" = False And byteOperation = OPERATION_DELETE Then
             MsgBox("You are not authorised to delete the issue/return details of newspaper.", MsgBoxStyle.Information)
+            byteOperation = OPERATION_MODIFY
             Exit Sub
         End If
 

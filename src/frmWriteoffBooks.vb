@@ -129,6 +129,7 @@ Public Class frmWriteoffBooks
             Exit Sub
         ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete the write-off details of books.", MsgBoxStyle.Information)
+            byteOperation = 2
             Exit Sub
         Else
             ' The blank test comes first so CLng never sees an empty string. A book on loan is

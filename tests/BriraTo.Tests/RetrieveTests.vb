@@ -90,6 +90,9 @@ Public Class RetrieveTests
             b.cmdSave.PerformClick()
             Assert.Empty(box.Texts)
             Assert.Equal("T8-Two", DbFixture.Sql("Select Title From L_AccessionRegister Where AccessionNo=8012"))
+            ' Ctrl+D does not delete from the display screen.
+            b.GetType().GetMethod("frmBooksEntry_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, New Object() {b, New KeyEventArgs(Keys.D Or Keys.Control)})
+            Assert.Equal(1L, CLng(DbFixture.Sql("Select Count(*) From L_AccessionRegister Where AccessionNo=8012")))
             b.Close()
         End Using
     End Sub
