@@ -525,7 +525,7 @@ Public Class frmJournalIssueReturn
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Integer.Parse(cmbCopyID.Text)))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@MemberID", Trim(txtMemberId.Text)))
-                            cmd.Parameters.Add(New OleDb.OleDbParameter("@ForDays", IIf(Trim(txtForDays.Text) = "", 0, Integer.Parse(txtForDays.Text))))
+                            cmd.Parameters.Add(New OleDb.OleDbParameter("@ForDays", If(Trim(txtForDays.Text) = "", 0, Integer.Parse(txtForDays.Text))))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@IsReturned", "N"))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@ReturnedDate", dtDueDate.Text))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", 0))
@@ -541,7 +541,7 @@ Public Class frmJournalIssueReturn
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@IsReturned", "Y"))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@ReturnedDate", Format(G__CUR_DATE, "dd-MMM-yyyy")))
                             ' An empty fine is stored as 0.
-                            cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", IIf(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
+                            cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", If(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@ReturnedToUser", Trim(G__CURRENT_UID)))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@Title", Trim(cmbTitle.Text)))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
@@ -558,7 +558,7 @@ Public Class frmJournalIssueReturn
                             cmd = New OleDb.OleDbCommand("Update L_JournalIssueReturn Set MemberType=?, MemberID=?, ForDays=? Where Title=? And PublishDate=? And SameCopyID=? And IsReturned='N'", ConnectionDetail)
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@MemberID", Long.Parse(txtMemberId.Text)))
-                            cmd.Parameters.Add(New OleDb.OleDbParameter("@ForDays", IIf(Trim(txtForDays.Text) = "", 0, Integer.Parse(txtForDays.Text))))
+                            cmd.Parameters.Add(New OleDb.OleDbParameter("@ForDays", If(Trim(txtForDays.Text) = "", 0, Integer.Parse(txtForDays.Text))))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@Title", Trim(cmbTitle.Text)))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Integer.Parse(cmbCopyID.Text)))
@@ -568,7 +568,7 @@ Public Class frmJournalIssueReturn
                         Else
                             'Journal Return Modification
                             cmd = New OleDb.OleDbCommand("Update L_JournalIssueReturn Set LateFine=? Where Title=? And PublishDate=? And SameCopyID=? And IsReturned='Y' And TransSeqDt=? And MemberType=? And MemberID=?", ConnectionDetail)
-                            cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", IIf(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
+                            cmd.Parameters.Add(New OleDb.OleDbParameter("@LateFine", If(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@Title", Trim(cmbTitle.Text)))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
                             cmd.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Integer.Parse(cmbCopyID.Text)))

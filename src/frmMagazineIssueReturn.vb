@@ -554,7 +554,7 @@ Public Class frmMagazineIssueReturn
                                 c.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Integer.Parse(cmbCopyID.Text)))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@MemberID", Trim(txtMemberId.Text)))
-                                c.Parameters.Add(New OleDb.OleDbParameter("@ForDays", IIf(Trim(txtForDays.Text) = "", 0, Integer.Parse(txtForDays.Text))))
+                                c.Parameters.Add(New OleDb.OleDbParameter("@ForDays", If(Trim(txtForDays.Text) = "", 0, Integer.Parse(txtForDays.Text))))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@IsReturned", "N"))
                                 ' Until the return, ReturnedDate holds the due date. IsReturned
                                 ' "N" marks the loan as open.
@@ -573,7 +573,7 @@ Public Class frmMagazineIssueReturn
                                 c.Parameters.Add(New OleDb.OleDbParameter("@TransSeqDt", GetCurrentTimeStamp))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@IsReturned", "Y"))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@ReturnedDate", Format(G__CUR_DATE, "dd-MMM-yyyy")))
-                                c.Parameters.Add(New OleDb.OleDbParameter("@LateFine", IIf(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
+                                c.Parameters.Add(New OleDb.OleDbParameter("@LateFine", If(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@ReturnedToUser", Trim(G__CURRENT_UID)))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@Title", Trim(cmbTitle.Text)))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
@@ -591,7 +591,7 @@ Public Class frmMagazineIssueReturn
                                 c = New OleDb.OleDbCommand("Update L_MagazineIssueReturn Set MemberType=?, MemberID=?, ForDays=? Where Title=? And PublishDate=? And SameCopyID=? And IsReturned='N'", Conn)
                                 c.Parameters.Add(New OleDb.OleDbParameter("@MemberType", Trim(cmbMemberType.Text)))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@MemberID", Int64.Parse(txtMemberId.Text)))
-                                c.Parameters.Add(New OleDb.OleDbParameter("@ForDays", IIf(Trim(txtForDays.Text) = "", 0, Integer.Parse(txtForDays.Text))))
+                                c.Parameters.Add(New OleDb.OleDbParameter("@ForDays", If(Trim(txtForDays.Text) = "", 0, Integer.Parse(txtForDays.Text))))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@Title", Trim(cmbTitle.Text)))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Integer.Parse(cmbCopyID.Text)))
@@ -602,7 +602,7 @@ Public Class frmMagazineIssueReturn
                                 ' Modifying a return changes only the fine. The row is identified
                                 ' by the TransSeqDt that PrintData loaded.
                                 c = New OleDb.OleDbCommand("Update L_MagazineIssueReturn Set LateFine=? Where Title=? And PublishDate=? And SameCopyID=? And IsReturned='Y' And TransSeqDt=? And MemberType=? And MemberID=?", Conn)
-                                c.Parameters.Add(New OleDb.OleDbParameter("@LateFine", IIf(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
+                                c.Parameters.Add(New OleDb.OleDbParameter("@LateFine", If(Trim(txtFine.Text) = "", 0, Double.Parse(txtFine.Text))))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@Title", Trim(cmbTitle.Text)))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@PublishDate", cmbPublishDate.Text))
                                 c.Parameters.Add(New OleDb.OleDbParameter("@SameCopyID", Integer.Parse(cmbCopyID.Text)))
