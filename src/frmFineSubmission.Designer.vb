@@ -243,7 +243,7 @@ Partial Class frmFineSubmission
         'dtNvDate
         '
         Me.dtNvDate.CalendarMonthBackground = System.Drawing.Color.LightCyan
-        Me.dtNvDate.CustomFormat = "dd-MMM-yyyy hh:mm:ss:ms"
+        Me.dtNvDate.CustomFormat = "dd-MMM-yyyy HH:mm:ss"
         Me.dtNvDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtNvDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtNvDate.Location = New System.Drawing.Point(20, 300)
