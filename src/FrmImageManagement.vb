@@ -175,7 +175,7 @@ Public Class frmImageManagement
     End Sub
 
     Private Sub cmbSetPhotograph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSetPhotograph.Click
-        StudentPhotoDia.ShowDialog()
+        If StudentPhotoDia.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
             picPhotograph.ImageLocation = CType(StudentPhotoDia.FileName, String)
         Catch ex As Exception
@@ -304,7 +304,7 @@ Public Class frmImageManagement
         cn.Close()
     End Sub
     Private Sub SetImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetImage.Click
-        StudentPhotoDia.ShowDialog()
+        If StudentPhotoDia.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
             picImage.ImageLocation = CType(StudentPhotoDia.FileName, String)
         Catch ex As Exception
@@ -493,7 +493,7 @@ Public Class frmImageManagement
     End Sub
 
     Private Sub cmdSetBookImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetBookImage.Click
-        StudentPhotoDia.ShowDialog()
+        If StudentPhotoDia.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
             picBookImage.ImageLocation = CType(StudentPhotoDia.FileName, String)
         Catch ex As Exception
