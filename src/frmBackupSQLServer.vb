@@ -23,7 +23,7 @@ Public Class frmBackupSQLServer
 
     Private Sub BackupSQLServerData()
         Dim cmdBack As OleDbCommand
-        Dim clsAdd As Object = New OleDbConnection
+        Dim conMaster As Object = New OleDbConnection
 
         If Trim(lblBackupFile.Text) = "" Then
             MsgBox("Must Select Backup To File Option", MsgBoxStyle.Critical, "Error...")
@@ -36,17 +36,17 @@ Public Class frmBackupSQLServer
             Exit Sub
         End If
 
-        clsAdd.ConnectionString = DatabaseLibrary.MasterDatabaseConString
-        clsAdd.open()
+        conMaster.ConnectionString = DatabaseLibrary.MasterDatabaseConString
+        conMaster.open()
         Try
-            cmdBack = New OleDbCommand("BACKUP DATABASE [" + Replace(Trim(txtDatabaseName.Text), "]", "]]") + "] TO DISK = '" + Replace(lblBackupFile.Text, "'", "''") + "'", clsAdd)
+            cmdBack = New OleDbCommand("BACKUP DATABASE [" + Replace(Trim(txtDatabaseName.Text), "]", "]]") + "] TO DISK = '" + Replace(lblBackupFile.Text, "'", "''") + "'", conMaster)
             cmdBack.ExecuteNonQuery()
             MsgBox("Complete Backup Database.")
         Catch ex As Exception
             MsgBox(ex.Message)
             MsgBox("Database backup error...", MsgBoxStyle.Critical, "Error")
         End Try
-        clsAdd.Close()
+        conMaster.Close()
         Me.Close()
     End Sub
 

@@ -40,9 +40,9 @@ Public Class frmRestoreToSQLServer
     End Sub
 
     Private Sub RestoreDataToSQLServer()
-        Dim cmdUsedCarBack As OleDbCommand
+        Dim cmdRestore As OleDbCommand
         Dim DBName As String
-        Dim clsAdd As Object = New OleDbConnection
+        Dim conMaster As Object = New OleDbConnection
         DBName = Trim(txtDatabaseName.Text)
 
         If Trim(lblBackupFile.Text) = "" Then
@@ -57,23 +57,23 @@ Public Class frmRestoreToSQLServer
         End If
 
         ' Uses the master connection, since the target database may not exist yet.
-        clsAdd.ConnectionString = DatabaseLibrary.MasterDatabaseConString
-        clsAdd.open()
+        conMaster.ConnectionString = DatabaseLibrary.MasterDatabaseConString
+        conMaster.open()
 
         Try
             ' The file list is read only so that a missing or unreadable backup fails here, before
             ' the restore; its rows are discarded.
-            cmdUsedCarBack = New OleDbCommand("RESTORE FILELISTONLY FROM DISK = '" + Replace(lblBackupFile.Text, "'", "''") + "'", clsAdd)
-            cmdUsedCarBack.ExecuteNonQuery()
-            cmdUsedCarBack = Nothing
+            cmdRestore = New OleDbCommand("RESTORE FILELISTONLY FROM DISK = '" + Replace(lblBackupFile.Text, "'", "''") + "'", conMaster)
+            cmdRestore.ExecuteNonQuery()
+            cmdRestore = Nothing
 
             ' The logical names AutoLib_dat and AutoLib_log must match the backup. For name Shop
             ' and folder D:\Data the files go to D:\Data\Shop.mdf and D:\Data\Shop.ldf. Quotes are
             ' doubled inside literals and ] inside the bracketed name.
-            cmdUsedCarBack = New OleDbCommand("RESTORE DATABASE [" + Replace(DBName, "]", "]]") + "] FROM DISK = '" + Replace(lblBackupFile.Text, "'", "''") + "' " & _
+            cmdRestore = New OleDbCommand("RESTORE DATABASE [" + Replace(DBName, "]", "]]") + "] FROM DISK = '" + Replace(lblBackupFile.Text, "'", "''") + "' " & _
                                                 "With Move 'AutoLib_dat' TO '" + Replace(lblDatabaseFolder.Text, "'", "''") + "\" + Replace(DBName, "'", "''") + ".mdf' , " & _
-                                                "Move 'AutoLib_log' TO '" + Replace(lblDatabaseFolder.Text, "'", "''") + "\" + Replace(DBName, "'", "''") + ".ldf'", clsAdd)
-            cmdUsedCarBack.ExecuteNonQuery()
+                                                "Move 'AutoLib_log' TO '" + Replace(lblDatabaseFolder.Text, "'", "''") + "\" + Replace(DBName, "'", "''") + ".ldf'", conMaster)
+            cmdRestore.ExecuteNonQuery()
 
             MsgBox("Complete Restoring Database.")
         Catch ex As Exception
@@ -81,7 +81,7 @@ Public Class frmRestoreToSQLServer
             MsgBox("Databse restoring error...", MsgBoxStyle.Critical, "Error")
         End Try
 
-        clsAdd.Close()
+        conMaster.Close()
         ' The form closes after success and after failure alike.
         Call ExitPoint()
 
