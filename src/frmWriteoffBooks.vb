@@ -9,10 +9,10 @@ Public Class frmWriteoffBooks
     Public byteOperation As Byte
     Private Perm As PermissionOnCCC = New PermissionOnCCC(800)
 
-    Private Sub frmIssueReturn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmWriteoffBooks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
 
-    Private Sub frmIssueReturn_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmWriteoffBooks_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim intKeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If intKeyAscii = 27 Then
@@ -27,7 +27,7 @@ Public Class frmWriteoffBooks
         If intKeyAscii = 0 Then e.Handled = True
     End Sub
 
-    Private Sub frmIssueReturn_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmWriteoffBooks_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KeyCode As Short = CShort(e.KeyCode)
         ' Modifier bits divided by &H10000. Control alone gives 2, so Ctrl+S and Ctrl+D fire only
         ' without Shift or Alt; Ctrl+Shift gives 3.
