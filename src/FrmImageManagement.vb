@@ -177,7 +177,7 @@ Public Class frmImageManagement
     Private Sub cmbSetPhotograph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSetPhotograph.Click
         If StudentPhotoDia.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
-            picPhotograph.ImageLocation = CType(StudentPhotoDia.FileName, String)
+            picPhotograph.ImageLocation = StudentPhotoDia.FileName
         Catch ex As Exception
             MsgBox("Wrong Image File...", MsgBoxStyle.Critical)
         End Try
@@ -205,7 +205,7 @@ Public Class frmImageManagement
             If Trim(txtMemberName.Text) = "" Then
                 MsgBox("Wrong Member ID Number...", MsgBoxStyle.Critical)
                 cn.Close()
-            ElseIf CType(picPhotograph.ImageLocation, String) = Nothing Then
+            ElseIf picPhotograph.ImageLocation = Nothing Then
                 cn.Close()
             Else
                 ' The insert or update runs inside this transaction. Any exception rolls it back
@@ -213,7 +213,7 @@ Public Class frmImageManagement
                 Tran = cn.BeginTransaction
                 Try
                     Photo = Nothing
-                    Photo = GetRawdataOfImage(CType(picPhotograph.ImageLocation, String))
+                    Photo = GetRawdataOfImage(picPhotograph.ImageLocation)
                     ' A NEW row gets only the selected size. The other column stays empty until a
                     ' later save of that size takes the Update branch.
                     If Trim(txtOperation.Text) = "NEW" Then
@@ -306,7 +306,7 @@ Public Class frmImageManagement
     Private Sub SetImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetImage.Click
         If StudentPhotoDia.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
-            picImage.ImageLocation = CType(StudentPhotoDia.FileName, String)
+            picImage.ImageLocation = StudentPhotoDia.FileName
         Catch ex As Exception
             MsgBox("Wrong Image File...", MsgBoxStyle.Critical)
         End Try
@@ -327,13 +327,13 @@ Public Class frmImageManagement
             If Trim(txtImageID.Text) = "" Then
                 MsgBox("Wrong Image ID...", MsgBoxStyle.Critical)
                 cn.Close()
-            ElseIf CType(picImage.ImageLocation, String) = Nothing Then
+            ElseIf picImage.ImageLocation = Nothing Then
                 cn.Close()
             Else
                 Tran = cn.BeginTransaction
                 Try
                     Photo = Nothing
-                    Photo = GetRawdataOfImage(CType(picImage.ImageLocation, String))
+                    Photo = GetRawdataOfImage(picImage.ImageLocation)
                     If Trim(txtOperation1.Text) = "NEW" Then
                         cmd = New OleDbCommand("Insert Into P_UsedPicture (PictureID,Picture) Values(?,?)", cn)
                         cmd.Parameters.Add(New OleDbParameter("@PictureID", CType(txtImageID.Text, String)))
@@ -495,7 +495,7 @@ Public Class frmImageManagement
     Private Sub cmdSetBookImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetBookImage.Click
         If StudentPhotoDia.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
-            picBookImage.ImageLocation = CType(StudentPhotoDia.FileName, String)
+            picBookImage.ImageLocation = StudentPhotoDia.FileName
         Catch ex As Exception
             MsgBox("Wrong Image File...", MsgBoxStyle.Critical)
         End Try
@@ -522,13 +522,13 @@ Public Class frmImageManagement
             If Trim(txtAuthorName.Text) = "" Then
                 MsgBox("Wrong txtAccession Number...", MsgBoxStyle.Critical)
                 cn.Close()
-            ElseIf CType(picBookImage.ImageLocation, String) = Nothing Then
+            ElseIf picBookImage.ImageLocation = Nothing Then
                 cn.Close()
             Else
                 Tran = cn.BeginTransaction
                 Try
                     Photo = Nothing
-                    Photo = GetRawdataOfImage(CType(picBookImage.ImageLocation, String))
+                    Photo = GetRawdataOfImage(picBookImage.ImageLocation)
                     ' As with member photos, a NEW row gets only the selected page, and the other
                     ' page column stays empty.
                     If Trim(txtOperation2.Text) = "NEW" Then
