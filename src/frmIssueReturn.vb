@@ -80,6 +80,7 @@ Public Class frmIssueReturn
         ' gives 3 and does not match.
         Dim intShift As Short = e.KeyData \ 65536
         If intKeyCode = Asc("S") And intShift = 2 Then
+            If ActiveControl Is txtAccessionNumber Then txtAccessionNumber_LostFocus(txtAccessionNumber, System.EventArgs.Empty)
             SaveData()
         ElseIf intKeyCode = Asc("D") And intShift = 2 And byteOperation <> 1 And byteOperation <> 5 Then
             e.SuppressKeyPress = True
