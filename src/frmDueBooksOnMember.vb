@@ -646,7 +646,7 @@ Public Class frmDueBooksOnMember
     ''' them being filled.
     ''' </summary>
     Private Sub txtMemberId_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMemberId.LostFocus
-        If Trim(txtMemberId.Text) <> "" Then
+        If Trim(txtMemberId.Text) <> "" AndAlso IsNumeric(txtMemberId.Text) Then
             PrintMemberInfo(cmbMemberType.Text, txtMemberId.Text)
         Else
             txtMemberName.Text = ""

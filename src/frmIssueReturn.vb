@@ -314,7 +314,7 @@ Public Class frmIssueReturn
         End If
     End Sub
     Private Sub txtMemberId_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMemberId.LostFocus
-        If Trim(txtMemberId.Text) <> "" Then
+        If Trim(txtMemberId.Text) <> "" AndAlso IsNumeric(txtMemberId.Text) Then
             PrintMemberInfo(cmbMemberType.Text, txtMemberId.Text)
         Else
             txtMemberName.Text = ""

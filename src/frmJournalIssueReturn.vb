@@ -331,8 +331,8 @@ Public Class frmJournalIssueReturn
 
     Private Sub txtMemberId_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMemberId.LostFocus
         If IsFromOuter Then Exit Sub
-        If Not Trim(txtMemberId.Text) = "" Then
-            ' The text is converted to Long for this call, so the ID must be numeric.
+        If Not Trim(txtMemberId.Text) = "" AndAlso IsNumeric(txtMemberId.Text) Then
+            ' The text is converted to Long for this call, so only a numeric ID is looked up.
             PrintMemberInfo(cmbMemberType.Text, txtMemberId.Text)
         Else
             txtMemberName.Text = ""

@@ -360,7 +360,7 @@ Public Class frmNewspaperIssueReturn
     Private Sub txtMemberId_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMemberId.LostFocus
         If IsFromOuter = True Then Exit Sub
 
-        If Not Trim(txtMemberId.Text) = "" Then
+        If Not Trim(txtMemberId.Text) = "" AndAlso IsNumeric(txtMemberId.Text) Then
             PrintMemberInfo(cmbMemberType.Text, txtMemberId.Text)
         Else
             txtMemberName.Text = ""

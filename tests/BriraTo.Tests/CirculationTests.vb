@@ -44,6 +44,9 @@ Public Class CirculationTests
         Dim f As frmIssueReturn = BookForm(7001)
         Assert.Equal("Book Issue", f.lblTitle.Text)
         f.cmbMemberType.Text = "T7A"
+        ' A mistyped ID is not looked up.
+        f.txtMemberId.Text = "70x1"
+        Handler(f, "txtMemberId_LostFocus")
         f.txtMemberId.Text = "7001"
         Handler(f, "txtMemberId_LostFocus")
         f.txtForDays.Text = "14"
@@ -146,6 +149,8 @@ Public Class CirculationTests
                                     End Function
         Dim i As Form = open()
         Ctl(i, "cmbMemberType").Text = "T7A"
+        Ctl(i, "txtMemberId").Text = id & "x"
+        Handler(i, "txtMemberId_LostFocus")
         Ctl(i, "txtMemberId").Text = id
         Handler(i, "txtMemberId_LostFocus")
         Using box As New MsgBoxCatcher(DialogResult.Yes)

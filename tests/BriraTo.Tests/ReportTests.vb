@@ -88,11 +88,11 @@ Public Class ReportTests
             DbFixture.Sql("Insert Into " & t & ",TransSeqDt,IssuedDate,PublishDate,MemberType,MemberID,ForDays,IsReturned) Values('T9-Back',Now(),'2026-11-02','2026-11-01','T9D',9011,7,'Y')")
         Next
         Dim y As New List(Of Single)
-        For Each id As String In New String() {"9099", "9011", "9012"}
+        For Each id As String In New String() {"9099", "90x1", "9011", "9012"}
             Using f As New frmDueBooksOnMember, box As New MsgBoxCatcher
                 ShowChild(f)
                 EnterMember(f, f.cmbMemberType, f.txtMemberId, "T9D", id)
-                If id = "9099" Then
+                If id = "9099" Or id = "90x1" Then
                     Click(f, f.cmdShow)
                     Assert.Equal("Wrong Member ID.", box.All)
                 Else
