@@ -109,6 +109,8 @@ Public Class frmAuditCheckList
                 Exit Sub
             End If
 
+            ' A run that threw part way leaves the connection open, so it is closed first.
+            MyConnG.Close()
             MyConnG.ConnectionString = ConString
             MyConnG.Open()
             cmd1 = New OleDbCommand("Select AccessionNo,Title,Author,BookPlace From L_AccessionRegister Where AccessionNo>=? And AccessionNo<=? " & strCond, MyConnG)

@@ -78,6 +78,8 @@ Public Class frmDueBooksOnMember
             End If
 
             If IsReportHeader = True Then
+                ' A run that threw part way leaves the connection open, so it is closed first.
+                MyConnG.Close()
                 MyConnG.ConnectionString = DatabaseLibrary.ConString
                 MyConnG.Open()
 

@@ -169,6 +169,8 @@ Public Class frmFineDetailsofMember
                 Exit Sub
             End If
             If IsReportHeader Then '================================ For Report Header Start
+                ' A run that threw part way leaves the connection open, so it is closed first.
+                MyConnG.Close()
                 MyConnG.ConnectionString = ConString
                 MyConnG.Open()
 
