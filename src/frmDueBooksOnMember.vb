@@ -206,7 +206,8 @@ Public Class frmDueBooksOnMember
 
 
             ' These flags let the next section open its own query and draw its own headings. The
-            ' next section then continues on this same sheet, below the closing rule.
+            ' next section then continues on this same sheet, below the closing rule, when there is
+            ' room for its headings and a first row.
             IsReportHeader = True
             IsPageHeader = True
 
@@ -219,6 +220,15 @@ Public Class frmDueBooksOnMember
         End If
 
         If RepSection = 2 Then
+
+            ' A section starts on the next sheet unless its headings and a first row fit above
+            ' the bottom margin.
+            If IsReportHeader = True And YCo_ordinate + 5 * HeightOfNextLine > e.MarginBounds.Bottom Then
+                e.HasMorePages = True
+                YCo_ordinate = e.MarginBounds.Top
+                Page = Page + 1
+                Exit Sub
+            End If
 
             If IsReportHeader = True Then
                 MyConnG.ConnectionString = DatabaseLibrary.ConString
@@ -302,6 +312,12 @@ Public Class frmDueBooksOnMember
         End If
 
         If RepSection = 3 Then
+            If IsReportHeader = True And YCo_ordinate + 5 * HeightOfNextLine > e.MarginBounds.Bottom Then
+                e.HasMorePages = True
+                YCo_ordinate = e.MarginBounds.Top
+                Page = Page + 1
+                Exit Sub
+            End If
             If IsReportHeader = True Then
                 MyConnG.ConnectionString = DatabaseLibrary.ConString
                 MyConnG.Open()
@@ -381,6 +397,12 @@ Public Class frmDueBooksOnMember
         End If
 
         If RepSection = 4 Then
+            If IsReportHeader = True And YCo_ordinate + 5 * HeightOfNextLine > e.MarginBounds.Bottom Then
+                e.HasMorePages = True
+                YCo_ordinate = e.MarginBounds.Top
+                Page = Page + 1
+                Exit Sub
+            End If
             If IsReportHeader = True Then
                 MyConnG.ConnectionString = DatabaseLibrary.ConString
                 MyConnG.Open()

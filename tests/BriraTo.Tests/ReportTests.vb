@@ -107,6 +107,32 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub DueBooksOnMemberStartsASectionOnTheNextSheetWhenItsHeadingsDoNotFit()
+        DbFixture.Sql("Insert Into L_MemberType (MemberType) Values('T9M')")
+        DbFixture.Sql("Insert Into L_Members (MemberID,MemberType,MemberName) Values(9013,'T9M','Reads Many')")
+        Using f As New frmDueBooksOnMember, box As New MsgBoxCatcher
+            ShowChild(f)
+            Click(f, f.cmdSetup)
+            f.txtPageLength.Text = "550"
+            Click(f, f.cmdSave)
+            EnterMember(f, f.cmbMemberType, f.txtMemberId, "T9M", "9013")
+            Try
+                ' Each further book moves the end of the books section down the sheet. Until a
+                ' second sheet is needed, the report stays above the bottom margin but for the
+                ' company line.
+                For acc As Integer = 9201 To 9240
+                    DbFixture.Sql("Insert Into L_AccessionRegister (AccessionNo,Title,Author) Values(?,'T9-Many','A')", acc)
+                    DbFixture.Sql("Insert Into L_IssueReturnRegister (TransSeqDt,IssuedDate,AccessionNo,MemberType,MemberID,ForDays) Values(Now(),'2026-12-01',?,'T9M',9013,14)", acc)
+                    If Pages(f, f.PD, f.cmdShow).Length > 1 Then Exit For
+                    Assert.InRange(CSng(Field(f, "YCo_ordinate")), 0, f.PD.DefaultPageSettings.PaperSize.Height - 100 + CSng(Field(f, "HeightOfNextLine")))
+                Next
+            Finally
+                SetEnvironment("PR_RP2_PL", "1100", "**", "")
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FineDetailsAddTheOpeningBalanceAndLateFinesLessWhatWasPaid()
         DbFixture.Sql("Insert Into L_MemberType (MemberType) Values('T9F')")
         DbFixture.Sql("Insert Into L_Members (MemberID,MemberType,MemberName,FineOpBal) Values(9021,'T9F','Fined',5)")
