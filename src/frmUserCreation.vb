@@ -204,16 +204,19 @@ Public Class frmUserCreation
             If Trim(txtUserID.Text) = G__CURRENT_UID Then
                 MsgBox("Deletion Ristricted...! You Are Current User.", MsgBoxStyle.Critical)
                 Condb.close()
+                ByteOperation = 2
                 Exit Sub
             End If
             If (Trim(txtUserID.Text) = "ADMIN") Then
                 MsgBox("Deletion Ristricted...! This Is The Supper Administrator.", MsgBoxStyle.Critical)
                 Condb.Close()
+                ByteOperation = 2
                 Exit Sub
             End If
             If IsExistStrValue("L_IssueReturnRegister", "IssuedByUser", Trim(txtUserID.Text)) Or IsExistStrValue("L_IssueReturnRegister", "ReturnedToUser", Trim(txtUserID.Text)) Or IsExistStrValue("L_MagazineIssueReturn", "ReturnedToUser", Trim(txtUserID.Text)) Or IsExistStrValue("L_MagazineIssueReturn", "IssuedByUser", Trim(txtUserID.Text)) Or IsExistStrValue("L_JournalIssueReturn", "ReturnedToUser", Trim(txtUserID.Text)) Or IsExistStrValue("L_JournalIssueReturn", "IssuedByUser", Trim(txtUserID.Text)) Or IsExistStrValue("L_NewspaperIssueReturn", "ReturnedToUser", Trim(txtUserID.Text)) Or IsExistStrValue("L_NewspaperIssueReturn", "IssuedByUser", Trim(txtUserID.Text)) Or IsExistStrValue("L_FineSubmission", "UserID", Trim(txtUserID.Text)) Then
                 MsgBox("Deletion Ristricted...! There are some transaction by this user.", MsgBoxStyle.Critical)
                 Condb.Close()
+                ByteOperation = 2
                 Exit Sub
             End If
         End If

@@ -52,6 +52,20 @@ Public Class AdminTests
         Assert.Equal("Deletion Ristricted...! This Is The Supper Administrator.", SaveUser(3, "ADMIN", "Administrator", DialogResult.Yes))
         G__CURRENT_UID = "ADMIN"
         Assert.Equal("Deletion Ristricted...! There are some transaction by this user.", SaveUser(3, "U11B", "Busy", DialogResult.Yes))
+        ' After a refused Ctrl+D the same screen saves a change again.
+        Dim h As New frmUserCreation With {.ByteOperation = 1}
+        ShowChild(h)
+        h.txtUserID.Text = "U11B"
+        h.GetType().GetMethod("txtUserID_LostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(h, New Object() {h, EventArgs.Empty})
+        h.txtRetypePassword.Select()
+        Application.DoEvents()
+        h.txtNewPassword.Text = "pw" : h.txtRetypePassword.Text = "pw"
+        Using box As New MsgBoxCatcher(DialogResult.Yes)
+            h.GetType().GetMethod("frmUserCreation_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(h, New Object() {h, New KeyEventArgs(Keys.D Or Keys.Control)})
+            h.txtUserName.Text = "Still Busy"
+            h.GetType().GetMethod("frmUserCreation_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(h, New Object() {h, New KeyEventArgs(Keys.S Or Keys.Control)})
+        End Using
+        Assert.Equal("Still Busy", GetUserNameToCode("U11B"))
         SaveUser(3, "U11A", "New Name", DialogResult.Yes)
         Assert.False(IsAnyRecord("P_User", "U_ID='U11A'"))
         Assert.True(IsAnyRecord("P_User", "U_ID='U11B'"))
